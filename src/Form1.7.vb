@@ -1,0 +1,495 @@
+Imports System.Net
+Imports System.IO
+
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents Button9 As System.Windows.Forms.Button
+    Friend WithEvents RadioButton1 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton2 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton3 As System.Windows.Forms.RadioButton
+    Friend WithEvents Button7 As System.Windows.Forms.Button
+    Friend WithEvents Button8 As System.Windows.Forms.Button
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Button10 As System.Windows.Forms.Button
+    Friend WithEvents Button11 As System.Windows.Forms.Button
+    Friend WithEvents Button13 As System.Windows.Forms.Button
+    Friend WithEvents ToolTipBox As System.Windows.Forms.CheckBox
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
+
+
+    Private Sub DownloadItemVersion(ByVal sURL As String, ByVal strFile As String, ByVal strFolder As String)
+
+
+        Dim fs As FileStream
+        Dim r As BinaryReader
+        Dim w As BinaryWriter
+        Dim iReadSize As Integer = 0
+        Dim sngReadLength As Integer
+        Dim iTest As Integer
+        Dim ByteArray(1024) As Byte
+
+        Form5.Show()
+        Form5.ProgressBar1.Value = 0
+
+        Try
+
+
+            Dim hrq As HttpWebRequest = WebRequest.Create(sURL)
+            Dim hrs As HttpWebResponse = hrq.GetResponse()
+            Form5.ProgressBar1.Maximum = hrs.ContentLength
+
+            fs = New FileStream(strFolder & "\" & strFile, FileMode.Create)
+            r = New BinaryReader(hrs.GetResponseStream)
+            w = New BinaryWriter(fs)
+            Do
+                Application.DoEvents()
+                iReadSize = r.Read(ByteArray, 0, 1024)
+                w.Write(ByteArray, 0, iReadSize)
+
+                Form5.ProgressBar1.Value += iReadSize
+
+                Form5.ProgressBar1.Update()
+
+
+                sngReadLength = iReadSize / 1000 + sngReadLength
+
+
+                iTest = hrs.ContentLength / 1000
+                Form5.Label3.Text = sngReadLength & " KB von: " & iTest & " KB"
+
+                Application.DoEvents()
+
+            Loop Until iReadSize = 0
+            w.Close()
+            r.Close()
+            fs.Close()
+
+            AboutBox1.Close()
+
+        Catch ex As Exception
+            Dim writer As New StreamWriter(Application.StartupPath & "\DDCGLog.txt")
+            writer.WriteLine(Now & ": " & ex.ToString) ' For debugging use only.
+            writer.Close()
+            Form5.Close()
+            MessageBox.Show(vbCrLf & ex.Message & vbCrLf & vbCrLf & "Zum Fortfahren benötigen Sie eine aktive Internetverbindung ! Das Programm wird beendet...", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+        End Try
+
+
+
+    End Sub
+
+    Private LS As ToolTip
+
+
+    Private Sub Button10_Click(sender As Object, e As EventArgs)
+
+        TextBox1.Clear()
+
+
+    End Sub
+
+    Private Sub Label16_Click(sender As Object, e As EventArgs)
+
+        TextBox1.Clear()
+
+
+    End Sub
+
+    Private Sub ListView5_SelectedIndexChanged(sender As Object, e As EventArgs)
+
+
+
+    End Sub
+
+    Private Sub ComboBox3_SelectedIndexChanged_2(sender As Object, e As EventArgs)
+
+
+        ProviderOverComment = CStr(ComboBox3.SelectedItem)
+
+        If ComboBox3.SelectedItem = "<<< Kein Programmanbieter Filter >>>" = True Then
+
+            ProviderOverComment = ""
+
+        End If
+
+
+        If Combo3Reset = True Then
+
+            Combo3Reset = False
+
+        Else
+
+            If KeinLoadTP = True Then
+
+
+            Else
+
+                LoadTP()
+
+            End If
+
+
+        End If
+
+
+    End Sub
+
+    Private Sub Label5_Click(sender As Object, e As EventArgs)
+
+
+    End Sub
+
+    Private Sub StatusStrip1_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs)
+
+    End Sub
+
+    Private Sub Form1_SizeChanged(sender As Object, e As EventArgs)
+        ToolStripProgressBar2.Width = StatusStrip1.Width - 10
+    End Sub
+
+    Private Sub ToolStripStatusLabel3_Click(sender As Object, e As EventArgs)
+
+    End Sub
+
+    Private Sub EinstellungenToolStripMenuItem_Click(sender As Object, e As EventArgs)
+
+        Form8.ShowDialog()
+
+
+    End Sub
+
+    Private Sub Label15_Click(sender As Object, e As EventArgs)
+
+    End Sub
+
+    Private Sub Button10_Click_1(sender As Object, e As EventArgs)
+        Dim msg As String
+        Dim response As MsgBoxResult
+        msg = "Stellen Sie bitte sicher das Ihre Transponderlisten aktuell sind. Die Sortierung wird anhand der verfügbaren Transponderlisten durchgeführt." & vbCrLf & vbCrLf & "Möchten Sie jetzt prüfen ob neue Transponderlisten zur Verfügung stehen ?"
+        response = MsgBox(msg, MsgBoxStyle.YesNo, "DVB-S Liste generieren...")
+        If response = MsgBoxResult.Yes Then
+            Dim TPShortName As String
+            Dim TPLocalFile As String
+            Dim fileName As String
+            Dim ffUp As String
+            If TPUpdateDebug = False Then
+                ffUp = "http://download.nordwind.example/download/tools/upgrade/upgradeCheck.txt"
+            Else
+                ffUp = "http://download.nordwind.example/download/tools/upgrade/upgradeCheckdebug.txt"
+            End If
+
+            fileName = ffUp
+            Dim fileNameSplit() As String
+            fileNameSplit = fileName.Split("/")
+            TPShortName = fileNameSplit(fileNameSplit.GetUpperBound(0))
+            TPLocalFile = Application.StartupPath & "\TPUpdate\"
+            DownloadItem(ffUp, TPShortName, TPLocalFile)
+            UpgradeCheck()
+
+        Else
+
+
+        End If
+
+        DVBC = False
+        DVBS = True
+
+        Preset.ShowDialog()
+
+    End Sub
+
+    Private Sub Button11_Click(sender As Object, e As EventArgs)
+
+        Dim msg As String
+        Dim response As MsgBoxResult
+
+        msg = "Über diese Funktion können Sie sich Sendergruppen automatisch zu Ihrer Vorsortierung hinzuholen." & " " & "Die Sender werden Anhand der geladenen Transponderliste gefunden..."
+        response = MsgBox(msg, MsgBoxStyle.Information + MsgBoxStyle.OkOnly)
+        If response = MsgBoxResult.Ok Then
+
+            DVBS = False
+            DVBC = True
+
+            Preset.Show()
+
+        End If
+
+
+    End Sub
+
+    Private Sub Button12_Click(sender As Object, e As EventArgs)
+
+        Dim NreA, NreB As String
+        Dim Length As Integer
+
+        Try
+            If ListView3.Items(0).SubItems(0).Text <> "0001" = True Then
+                ListView3.Items(0).SubItems(0).Text = "0001"
+
+            End If
+
+        Catch ex As Exception
+            Dim writer As New StreamWriter(Application.StartupPath & "\DDCGLog.txt")
+            writer.WriteLine(Now & ": " & ex.ToString) ' For debugging use only.
+            writer.Close()
+        End Try
+
+        Try
+            For i As Integer = 0 To ListView3.Items.Count - 1
+
+                NreA = CStr(ListView3.Items(i).SubItems(0).Text + 1)
+
+                NreB = NreA
+
+                Length = NreB.Length
+                If Length = 1 Then NreB = NreB.Insert(0, "000")
+                If Length = 2 Then NreB = NreB.Insert(0, "00")
+                If Length = 3 Then NreB = NreB.Insert(0, "0")
+
+                NreA = NreB
+
+
+                Do Until NreA = ListView3.Items(i + 1).SubItems(0).Text = True
+
+                    If NreA = ListView3.Items(i + 1).SubItems(0).Text Then Exit Do
+                    If NreA > ListView3.Items(i + 1).SubItems(0).Text Then Exit Do
+
+
+                    For i2 As Integer = i + 1 To ListView3.Items.Count - 1
+
+                        ListView3.Items(i2).SubItems(0).Text = CStr(ListView3.Items(i2).SubItems(0).Text - 1)
+
+                        NreB = ListView3.Items(i2).SubItems(0).Text
+
+                        Length = NreB.Length
+                        If Length = 1 Then NreB = NreB.Insert(0, "000")
+                        If Length = 2 Then NreB = NreB.Insert(0, "00")
+                        If Length = 3 Then NreB = NreB.Insert(0, "0")
+
+
+                        ListView3.Items(i2).SubItems(0).Text = NreB
+
+
+                    Next
+
+                Loop
+            Next
+
+        Catch ex As Exception
+            Dim writer As New StreamWriter(Application.StartupPath & "\DDCGLog.txt")
+            writer.WriteLine(Now & ": " & ex.ToString) ' For debugging use only.
+            writer.Close()
+        End Try
+    End Sub
+
+    Private Sub OptionenToolStripMenuItem_Click(sender As Object, e As EventArgs)
+
+    End Sub
+
+    Private Sub StandardTransponderlisteHinzufügenToolStripMenuItem_Click(sender As Object, e As EventArgs)
+        Form9.ShowDialog()
+
+    End Sub
+
+
+    Private Sub Button13_Click(sender As Object, e As EventArgs)
+
+        If OpenFileDialog2.FileName = vbNullString = True Then
+            MsgBox("Es wurde keine Liste geladen !" & vbCrLf & _
+                  "Bitte laden Sie eine Transponderliste über das Menü " & """" & "Datei -> Transponderliste laden..." & """" & " und wiederholen Sie den Vorgang.", MsgBoxStyle.Critical)
+
+            Exit Sub
+        End If
+
+
+        DVBS = False
+        DVBC = True
+
+
+        Preset.ShowDialog()
+
+    End Sub
+
+    Private Sub Label12_Click(sender As Object, e As EventArgs)
+        ComboBox3.SelectedItem = "<<< Kein Programmanbieter Filter >>>"
+
+    End Sub
+
+    Private Sub ToolTipBox_CheckedChanged(sender As Object, e As EventArgs)
+        If ToolTipBox.Checked = True Then
+            LS.AutomaticDelay = 300
+            LS.ToolTipTitle = "Nordwind Kanalsortierer Quick Help:"
+            LS.ToolTipIcon = ToolTipIcon.Info
+            LS.AutoPopDelay = 1000000
+            LS.IsBalloon = True
+            LS.UseFading = True
+            LS.SetToolTip(Button12, "Alle Lücken in der Reihenfolge schließen")
+            LS.SetToolTip(Button10, "Generiert eine PresetListe aus den Standard DVB-S Transponderlisten.")
+            LS.SetToolTip(Button11, "Generiert eine PresetListe aus einer Standard DVB-C Transponderlisten." & vbCrLf & "Bitte wählen Sie die DVB-C Transponderliste vorher aus.")
+            LS.SetToolTip(Button13, "Generiert eine PresetListe aus einer " & """" & "nicht" & """" & " Standard Transponderlisten." & vbCrLf & " Bitte wählen Sie die Transponderliste vorher über das Menü " & """" & "Datei -> Transponderliste" & """" & " laden aus.")
+
+            LS.SetToolTip(Button9, "Sender aus Transponderliste in Kanalliste verschieben" & vbCrLf & "HotKey: Linke Maus Doppelcklick")
+            LS.SetToolTip(Button8, "Sender aus Transponderliste in Kanalliste verschieben" & vbCrLf & "HotKey: Linke Maus Doppelcklick")
+            LS.SetToolTip(Button5, "Sender aus Kanalliste in Transponderliste verschieben" & vbCrLf & "HotKey: Entf/Del")
+            LS.SetToolTip(Button2, "Ausgewählten Kanal eine Kanalnummer nach oben verschieben" & vbCrLf & "HotKey: F11")
+            LS.SetToolTip(CheckBox1, "Filtersetzung um nur TV Sender anzuzeigen")
+            LS.SetToolTip(CheckBox3, "Filtersetzung um nur Radio Sender anzuzeigen")
+            LS.SetToolTip(CheckBox5, "Filtersetzung um nur Verschlüsselte Sender anzuzeigen")
+            LS.SetToolTip(CheckBox2, "Filtersetzung um nur Free To Air anzuzeigen")
+
+            LS.SetToolTip(Button3, "Ausgewählten Kanal eine Kanalnummer nach unten verschieben" & vbCrLf & "HotKey: F12")
+            LS.SetToolTip(ComboBox1, "Standard Transponderliste auswählen...")
+            LS.SetToolTip(ComboBox3, "Nur Sender eines bestimmten Anbieters anzeigen...")
+            LS.SetToolTip(Panel3, "Teiltextsuche: geben Sie eine Zeichenfolge des Sendernamens ein den Sie suchen möchten")
+            LS.SetToolTip(TextBox1, "Teiltextsuche: geben Sie eine Zeichenfolge des Sendernamens ein den Sie suchen möchten")
+            LS.SetToolTip(CheckBox4, "Die Kanäle werden in der Transponderliste farbig dargestellt")
+            LS.SetToolTip(Button1, "Die Sender in der Kanalliste werden vom ersten Sender bis zum letzten Sender neu durch nummeriert")
+            LS.SetToolTip(CheckBox6, "Wenn der Haken gesetzt ist, werden im DVBCine Conifg Tool von Nordwind, die erstellte Vorbelegung" & vbCrLf & "und evtl. erstellte Transponderlisten automatisch eingetragen.")
+            LS.SetToolTip(RadioButton2, "Beim Verschieben eines Senders aus der Transponderliste in die Vorsortierung, wird der zu verschiebende Sender" & vbCrLf & "mit dem letzten Sender in der Kanalliste auf einen Platz zusammengefügt." & vbCrLf & "Dies ist z.B. Sinnvoll für Sky Options Kanäle oder Regionale Sender.")
+            LS.SetToolTip(RadioButton1, "Beim Verschieben eines Senders aus der Transponderliste in die Vorsortierung, wird der zu verschiebende Sender" & vbCrLf & "immer an das Ender der Liste angehängt.")
+            LS.SetToolTip(RadioButton3, "Beim Verschieben eines Senders aus der Transponderliste in die Vorsortierung, wird der zu verschiebende Sender" & vbCrLf & "in den nächst freien Kanalplatz in der Reihenfolge eingetragen.")
+
+            LS.SetToolTip(GroupBox1, "Mit einem Doppelklick auf einen Sender in der Vorsortierung, können Sie die Werte" & vbCrLf & "für die Kanalnummer, so wie den Namen des Senders manuell ändern." & vbCrLf & "HotKey: Linke Maus Doppelcklick")
+            LS.SetToolTip(Button7, "Speichern Sie Ihre Vorsortierung für das Windows Media Center, während der Speicherung" & vbCrLf & "werden Sie gefragt ob Sie auch eine Transponderliste für die Vorsortierung mit erstellen möchten")
+            LS.SetToolTip(Label11, "Nutzen Sie die unteren drei Schaltflächen (je nach Typ der Transponderliste), um anhand " & vbCrLf & "von vorgefertigten Kanalzusammenstellungen eine Individuelle Liste zu generieren")
+
+            LS.SetToolTip(ListView2, "Hier sehen Sie die Sender welche Ihnen über die Teiltextsuche in der Transponderlist zur Verfügung stehen" & vbCrLf & "Diese können Sie mit einem Doppelklick in Ihre Vorsortierung schieben oder mit der rechten Pfeiltaste")
+            LS.SetToolTip(ListView1, "Hier sehen Sie die Sender welche Ihnen in der Transponderlist zur Verfügung stehen" & vbCrLf & "Diese können Sie mit einem Doppelklick in Ihre Vorsortierung schieben oder mit der rechten Pfeiltaste")
+
+
+            LS.SetToolTip(Button14, "Alle Sender hinzufügen oder am Ende der Liste anhängen")
+
+
+        End If
+
+        If ToolTipBox.Checked = False Then
+
+            LS.RemoveAll()
+
+        End If
+    End Sub
+
+    Private Sub Timer2_Tick(sender As Object, e As EventArgs)
+
+
+    End Sub
+
+    Private Sub Label13_Click(sender As Object, e As EventArgs)
+
+
+    End Sub
+
+    Private Sub BeendenToolStripMenuItem_Click(sender As Object, e As EventArgs)
+        Close()
+    End Sub
+
+    Private Sub LückenInVorsortierungAutomatischSchließenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If LückenInVorsortierungAutomatischSchließenToolStripMenuItem.CheckState = CheckState.Checked Then
+            Button12.PerformClick()
+        End If
+    End Sub
+
+    Private Sub Button14_Click(sender As Object, e As EventArgs)
+
+        Dim Zeile As String
+        Dim Zeilen(11) As String
+        Dim C As Integer
+
+        Dim Quelle As String
+
+        C = 0
+
+
+        ListView1.Items.Clear()
+
+        If Label15.Text = "True" = True Then
+
+            Quelle = FremdListe
+
+        Else
+
+            Quelle = ComboBox1.Text
+
+        End If
+
+
+
+
+        Dim obj1 As New System.IO.StreamReader(TransponderListeLaden)
+
+
+        Zeile = obj1.ReadLine()
+        Zeilen = Zeile.Split(",")
+
+
+        Try
+
+            Do
+
+                Zeile = obj1.ReadLine()
+                Zeilen = Zeile.Split(",")
+
+
+                Zeilen(0) = Zeilen(0).Remove(0, 1)
+                Dim Anzahl As Integer
+                Anzahl = Zeilen(0).Length
+                Anzahl = Anzahl - 1
+                Zeilen(0) = Zeilen(0).Remove(Anzahl)
+
+                Zeilen(1) = Zeilen(1).Remove(0, 1)
+                Anzahl = Zeilen(1).Length
+                Anzahl = Anzahl - 1
+                Zeilen(1) = Zeilen(1).Remove(Anzahl)
+
+                If Zeilen(8) = "1" = True Then Zeilen(8) = "Ja"
+                If Zeilen(8) = "0" = True Then Zeilen(8) = "Nein"
+
+                C = C + 1
+
+                DEintrag = C
+
+                Dim Zaehler As Integer
+
+                Zaehler = DEintrag.Length
+
+
+                If Zaehler = 1 = True Then DEintrag = "000" & DEintrag
+                If Zaehler = 2 = True Then DEintrag = "00" & DEintrag
+                If Zaehler = 3 = True Then DEintrag = "0" & DEintrag
+
+                Dim ListviewEintrag As ListViewItem
+
+                ListviewEintrag = ListView3.Items.Add(DEintrag)
+                Zeilen(1).Replace(Chr(34), "")
+                ListviewEintrag.SubItems.Add(Zeilen(1))
+                ListviewEintrag.SubItems.Add("")
+                ListviewEintrag.SubItems.Add(Zeilen(8))
+                ListviewEintrag.SubItems.Add(Zeilen(2))
+                ListviewEintrag.SubItems.Add(Zeilen(5))
+                ListviewEintrag.SubItems.Add(Zeilen(6))
+                ListviewEintrag.SubItems.Add(Zeilen(7))
+                ListviewEintrag.SubItems.Add("")
+                ListviewEintrag.SubItems.Add(Quelle)
+
+                ListviewEintrag.SubItems.Add(Zeilen(0) & ",""" & Zeilen(1) & """," & Zeilen(2) & "," & Zeilen(3) & "," & Zeilen(4) & "," & Zeilen(5) & "," & Zeilen(6) & "," & Zeilen(7) & "," & Zeilen(8) & "," & Zeilen(9) & "," & Zeilen(10) & "," & Zeilen(11) & ",")
+
+
+                ListviewEintrag = Nothing
+
+
+            Loop
+        Catch ex As Exception
+            Dim writer As New StreamWriter(Application.StartupPath & "\DDCGLog.txt")
+            writer.WriteLine(Now & ": " & ex.ToString) ' For debugging use only.
+            writer.Close()
+            obj1.Close()
+        End Try
+
+    End Sub
+
+End Class
