@@ -967,7 +967,7 @@ Partial Public Class Form1
     ''' Layout is suspended while Kanalrauf4 removes, reinserts and renames rows, and is resumed
     ''' once at the end.
     ''' </summary>
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         ListView3.SuspendLayout()
 
         Kanalrauf4()

@@ -132,12 +132,12 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub ListView3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ListView3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView3.Click
         ListView3.MultiSelect = False
         ListView3.MultiSelect = True
     End Sub
 
-    Private Sub ListView3_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ListView3_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListView3.KeyDown
         If e.Control = True And e.KeyCode = Keys.A Then
             Dim TVItem As ListViewItem
             For Each TVItem In ListView3.Items
@@ -159,11 +159,11 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub ListView3_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub ListView3_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView3.MouseDoubleClick
         Button5.PerformClick()
     End Sub
 
-    Private Sub TextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox2.TextChanged
 
     End Sub
 
@@ -267,15 +267,15 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Kanalrunter2()
     End Sub
 
-    Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox3.TextChanged
         TextBoxx3 = TextBox3.Text
     End Sub
 
-    Private Sub TextBox2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2.KeyPress
 
         Select Case Asc(e.KeyChar)
             ' Only digits (48 to 57) and backspace (8) pass. Setting Handled drops every other key
@@ -366,7 +366,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
 
         Dim X3 As Integer
         Try
@@ -425,7 +425,7 @@ Partial Public Class Form1
         ListView2.Sorting = SortOrder.Ascending
     End Sub
 
-    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
         Dim F3 As MsgBoxResult
         OpenFileDialog2.FileName = Nothing
         Label10.Visible = False

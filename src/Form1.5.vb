@@ -17,7 +17,7 @@ Partial Public Class Form1
     ''' The column map is NAME=sub 1, ONID=5, TSID=6, SID=7, RADIO=3, RENAME=2, CHANNEL=0, EPG_ID=8
     ''' and Comment="sub 9@sub 10".
     ''' </summary>
-    Private Sub Button7_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button7_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button7.Click
         If ListView3.Items.Count = 0 Then MsgBox("Es sind keine Daten zum speichern vorhanden !", MsgBoxStyle.Critical) : Exit Sub
         Dim one As String
         ' Header of every transponder list file. It is compared with the first line of an existing
@@ -143,16 +143,14 @@ Kacke:
                 Dim line As String
                 s2 = ListView3.Items.Item(i2).SubItems.Item(9).Text
 
-                ' A source containing ":\" is taken as a full path. Only its file name is used,
-                ' inside the chosen folder. Any other source is looked up by name in TPLoad.ini.
-                If s2.Contains(":\") Then
+                ' A rooted source is taken as a full path. Only its file name is used, inside the
+                ' chosen folder. Any other source is looked up by name in TPLoad.ini.
+                If IO.Path.IsPathRooted(s2) Then
                     Dim lkk As Boolean = True
 
-                    Dim type1() As String
                     Dim type2 As String
 
-                    type1 = s2.Split("\")
-                    type2 = type1(type1.GetUpperBound(0))
+                    type2 = IO.Path.GetFileName(s2)
 
 
                     ' The target is opened in append mode. The header goes in only if the file
@@ -279,7 +277,15 @@ ich:
 
 
                 For i4 = 0 To ListBox1.Items.Count - 1
-                    BakWriter.WriteLine(ListBox1.Items(i4), System.Text.Encoding.UTF8)
+                    Dim Zeile As String = ListBox1.Items(i4)
+                    ' With the option on, every row is written as unencrypted: ENC is field 9, or
+                    ' 10 when the quoted name holds a comma.
+                    If VerschlüsselteKanäleAlsUnverschlüsselteImWMCAnzeigenToolStripMenuItem.Checked Then
+                        Dim Felder() As String = Zeile.Split(",")
+                        If Felder(1).EndsWith(Chr(34)) Then Felder(9) = "0" Else Felder(10) = "0"
+                        Zeile = String.Join(",", Felder)
+                    End If
+                    BakWriter.WriteLine(Zeile, System.Text.Encoding.UTF8)
                 Next
                 BakWriter.Close()
 
@@ -438,13 +444,13 @@ ich2:
     End Function
 
 
-    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         LinkLabel1.Links.Item(0).LinkData = "http://www.contoso.example"
         System.Diagnostics.Process.Start(e.Link.LinkData)
     End Sub
 
 
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
 
 
         ' CheckBox1 and CheckBox3 lock each other out while checked. After the change the list is
@@ -456,7 +462,7 @@ ich2:
 
     End Sub
 
-    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckedChanged
         ' CheckBox2 and CheckBox5 lock each other out, in the same way as CheckBox1 and CheckBox3.
         If CheckBox2.Checked = True Then CheckBox5.Enabled = False
         If CheckBox2.Checked = False Then CheckBox5.Enabled = True
@@ -465,7 +471,7 @@ ich2:
         TextBox1_TextChanged(sender, e)
     End Sub
 
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
         Dim ML As MsgBoxResult = MsgBox("Durch das neu Ordnen der Kanäle, wird die vorhandene Sortierung durch eine neue fortlaufenden Durchnummerierung überschrieben, beginnend ab dem ersten Eintrag ! " & ControlChars.Cr & ControlChars.Cr & "Möchten Sie wirklich fortfahren ?", MsgBoxStyle.YesNo)
         ' 6 is the value of MsgBoxResult.Yes.
@@ -498,7 +504,7 @@ ich2:
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub ListView3_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub ListView3_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView3.MouseDown
         If e.Button = System.Windows.Forms.MouseButtons.Right Then
             Dim clickedItem As ListViewItem = ListView3.GetItemAt(e.X, e.Y)
             ' The context menu opens only when the right-click lands on an item.
@@ -508,7 +514,7 @@ ich2:
         End If
     End Sub
 
-    Private Sub ListView3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ListView3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView3.SelectedIndexChanged
         ' The action buttons are enabled only while the list has at least one entry.
         If ListView3.Items.Count = 0 Then Button2.Enabled = False : Button3.Enabled = False : Button5.Enabled = False : Button12.Enabled = False Else Button2.Enabled = True : Button3.Enabled = True : Button5.Enabled = True : Button12.Enabled = True
 
@@ -522,7 +528,7 @@ ich2:
 
     End Sub
 
-    Private Sub CheckBox3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox3.CheckedChanged
         If CheckBox3.Checked = True Then CheckBox1.Enabled = False
         If CheckBox3.Checked = False Then CheckBox1.Enabled = True
         LoadTP()

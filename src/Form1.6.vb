@@ -7,7 +7,7 @@ Partial Public Class Form1
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents TextBox4 As System.Windows.Forms.TextBox
 
-    Private Sub CheckBox4_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox4_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox4.CheckedChanged
         For n As Integer = 0 To ListView1.Items.Count - 1
             With ListView1
                 If CheckBox4.Checked = True And .Items(n).SubItems(1).Text = "Ja" And .Items(n).SubItems(6).Text = "Nein" Then .Items(n).ForeColor = Color.Blue
@@ -31,7 +31,7 @@ Partial Public Class Form1
             End With
         Next
     End Sub
-    Private Sub CheckBox5_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox5_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox5.CheckedChanged
         If CheckBox5.Checked = True Then
             CheckBox2.Enabled = False
         End If
@@ -50,7 +50,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub NeueVorsortierungToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub NeueVorsortierungToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NeueVorsortierungToolStripMenuItem.Click
         Dim abfrage As MsgBoxResult
         If ListView3.Items.Count <> 0 Then
             abfrage = MsgBox("Achtung ! Durch das löschen der alten Vorsortierung gehen nicht gespeicherte Daten verloren ! Möchten Sie fortfahren ?", MsgBoxStyle.YesNo)
@@ -60,10 +60,10 @@ Partial Public Class Form1
             ComboBox1_SelectedIndexChanged(sender, e)
         End If
     End Sub
-    Private Sub VorsortierungSpeichernToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub VorsortierungSpeichernToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VorsortierungSpeichernToolStripMenuItem.Click
         Button7_Click(sender, e)
     End Sub
-    Private Sub VorsortierungLadenToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub VorsortierungLadenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VorsortierungLadenToolStripMenuItem.Click
         Dim Splits() As String
         Dim Füller As String
         Dim zahl, höhe As Integer
@@ -199,7 +199,7 @@ Partial Public Class Form1
 
         End If
     End Sub
-    Private Sub TranponderlisteLadenToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub TranponderlisteLadenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TranponderlisteLadenToolStripMenuItem.Click
 
         With OpenFileDialog2
             .Filter = "CSV - VelviBex/DVBViewer Transponderliste (*.csv)|*.csv|INI - DVBViewer/Transedit Senderexport (*.ini)|*.ini|Alle Dateien (*.*)|*.*"
@@ -269,24 +269,24 @@ Partial Public Class Form1
         Application.DoEvents()
         TextBox1.Focus()
     End Sub
-    Private Sub KanallisteDruckenToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub KanallisteDruckenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles KanallisteDruckenToolStripMenuItem.Click
         If ListView3.Items.Count = 0 Then
             MsgBox("Es sind keine Daten zum drucken vorhanden !", MsgBoxStyle.Critical)
             Exit Sub
         End If
         drucken.ShowDialog()
     End Sub
-    Private Sub TransponderlisteUpdatenToolStripMenuItem_Click(sender As Object, e As EventArgs)
-        Form3.ShowDialog()
+    Private Sub TransponderlisteUpdatenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TransponderlisteUpdatenToolStripMenuItem.Click
+        NeueTransponderlistenDownloadenToolStripMenuItem_Click(sender, e)
     End Sub
-    Private Sub AlgemeinToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AlgemeinToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AlgemeinToolStripMenuItem.Click
         Process.Start(Application.StartupPath & "\Help\manual.pdf")
     End Sub
-    Private Sub AboutToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub AboutToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles AboutToolStripMenuItem1.Click
         Form2.ShowDialog()
     End Sub
 
-    Private Sub NeueTransponderlistenDownloadenToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub NeueTransponderlistenDownloadenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NeueTransponderlistenDownloadenToolStripMenuItem.Click
         If TextBox4.Text = "runindebugtp" Then
             TPUpdateDebug = True
         Else

@@ -69,7 +69,7 @@ Partial Public Class Form1
             r.Close()
             fs.Close()
 
-            AboutBox1.Close()
+            Form2.Close()
 
         Catch ex As Exception
             Dim writer As New StreamWriter(Application.StartupPath & "\DDCGLog.txt")
@@ -83,7 +83,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private LS As ToolTip
+    Private LS As New ToolTip
 
 
     Private Sub Button10_Click(sender As Object, e As EventArgs)
@@ -93,7 +93,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Label16_Click(sender As Object, e As EventArgs)
+    Private Sub Label16_Click(sender As Object, e As EventArgs) Handles Label16.Click
 
         TextBox1.Clear()
 
@@ -106,7 +106,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub ComboBox3_SelectedIndexChanged_2(sender As Object, e As EventArgs)
+    Private Sub ComboBox3_SelectedIndexChanged_2(sender As Object, e As EventArgs) Handles ComboBox3.SelectedIndexChanged
 
 
         ProviderOverComment = CStr(ComboBox3.SelectedItem)
@@ -144,30 +144,30 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub StatusStrip1_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs)
+    Private Sub StatusStrip1_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles StatusStrip1.ItemClicked
 
     End Sub
 
-    Private Sub Form1_SizeChanged(sender As Object, e As EventArgs)
+    Private Sub Form1_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
         ToolStripProgressBar2.Width = StatusStrip1.Width - 10
     End Sub
 
-    Private Sub ToolStripStatusLabel3_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripStatusLabel3_Click(sender As Object, e As EventArgs) Handles ToolStripStatusLabel3.Click
 
     End Sub
 
-    Private Sub EinstellungenToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub EinstellungenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EinstellungenToolStripMenuItem.Click
 
         Form8.ShowDialog()
 
 
     End Sub
 
-    Private Sub Label15_Click(sender As Object, e As EventArgs)
+    Private Sub Label15_Click(sender As Object, e As EventArgs) Handles Label15.Click
 
     End Sub
 
-    Private Sub Button10_Click_1(sender As Object, e As EventArgs)
+    Private Sub Button10_Click_1(sender As Object, e As EventArgs) Handles Button10.Click
         Dim msg As String
         Dim response As MsgBoxResult
         msg = "Stellen Sie bitte sicher das Ihre Transponderlisten aktuell sind. Die Sortierung wird anhand der verfügbaren Transponderlisten durchgeführt." & vbCrLf & vbCrLf & "Möchten Sie jetzt prüfen ob neue Transponderlisten zur Verfügung stehen ?"
@@ -203,7 +203,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Button11_Click(sender As Object, e As EventArgs)
+    Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
 
         Dim msg As String
         Dim response As MsgBoxResult
@@ -222,7 +222,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Button12_Click(sender As Object, e As EventArgs)
+    Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
 
         Dim NreA, NreB As String
         Dim Length As Integer
@@ -287,17 +287,17 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub OptionenToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub OptionenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OptionenToolStripMenuItem.Click
 
     End Sub
 
-    Private Sub StandardTransponderlisteHinzufügenToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub StandardTransponderlisteHinzufügenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles StandardTransponderlisteHinzufügenToolStripMenuItem.Click
         Form9.ShowDialog()
 
     End Sub
 
 
-    Private Sub Button13_Click(sender As Object, e As EventArgs)
+    Private Sub Button13_Click(sender As Object, e As EventArgs) Handles Button13.Click
 
         If OpenFileDialog2.FileName = vbNullString = True Then
             MsgBox("Es wurde keine Liste geladen !" & vbCrLf & _
@@ -315,12 +315,12 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Label12_Click(sender As Object, e As EventArgs)
+    Private Sub Label12_Click(sender As Object, e As EventArgs) Handles Label12.Click
         ComboBox3.SelectedItem = "<<< Kein Programmanbieter Filter >>>"
 
     End Sub
 
-    Private Sub ToolTipBox_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub ToolTipBox_CheckedChanged(sender As Object, e As EventArgs) Handles ToolTipBox.CheckedChanged
         If ToolTipBox.Checked = True Then
             LS.AutomaticDelay = 300
             LS.ToolTipTitle = "Nordwind Kanalsortierer Quick Help:"
@@ -384,17 +384,17 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub BeendenToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub BeendenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BeendenToolStripMenuItem.Click
         Close()
     End Sub
 
-    Private Sub LückenInVorsortierungAutomatischSchließenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LückenInVorsortierungAutomatischSchließenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LückenInVorsortierungAutomatischSchließenToolStripMenuItem.Click
         If LückenInVorsortierungAutomatischSchließenToolStripMenuItem.CheckState = CheckState.Checked Then
             Button12.PerformClick()
         End If
     End Sub
 
-    Private Sub Button14_Click(sender As Object, e As EventArgs)
+    Private Sub Button14_Click(sender As Object, e As EventArgs) Handles Button14.Click
 
         Dim Zeile As String
         Dim Zeilen(11) As String

@@ -13,7 +13,7 @@ Partial Public Class Form1
     ''' and its result decides what happens: OK takes the updated data (blue), No removes the
     ''' channel, Ignore keeps it (red) and Cancel stops the check.
     ''' </summary>
-    Private Sub SenderInVorsortierungMitTransponderlisteAufAktualisierungenPrüfenToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub SenderInVorsortierungMitTransponderlisteAufAktualisierungenPrüfenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SenderInVorsortierungMitTransponderlisteAufAktualisierungenPrüfenToolStripMenuItem.Click
         Dim AnzahlSenderGeklaut, AnzahlSenderGeändert, AnzahlSenderNichtGeändert, AnzahlSenderRemove As Integer
 
         ListView1.SelectedItems.Clear()
@@ -265,10 +265,18 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub BeimStartPrüfenObNeueTransponderlistenZurVerfügungStehenToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub BeimStartPrüfenObNeueTransponderlistenZurVerfügungStehenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BeimStartPrüfenObNeueTransponderlistenZurVerfügungStehenToolStripMenuItem.Click
     End Sub
 
-    Private Sub MakierteEinträgeAufGleichenProvidernamenSetzenToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    ''' <summary>
+    ''' Shows Button14 (add all channels) and TextBox4 (debug key) while the item is checked.
+    ''' </summary>
+    Private Sub ErweiterteOptionenAnzeigenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ErweiterteOptionenAnzeigenToolStripMenuItem.Click
+        Button14.Visible = ErweiterteOptionenAnzeigenToolStripMenuItem.Checked
+        TextBox4.Visible = ErweiterteOptionenAnzeigenToolStripMenuItem.Checked
+    End Sub
+
+    Private Sub MakierteEinträgeAufGleichenProvidernamenSetzenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MakierteEinträgeAufGleichenProvidernamenSetzenToolStripMenuItem.Click
         ' Merging needs at least one marked channel in ListView3.
         If ListView3.SelectedItems.Count < 1 Then
             MessageBox.Show("Es wurden keine Sender markiert. Bitte markieren Sie die Sender in der Kanalliste, dessen Provider / Satelliten Sie zusammenführen möchten", "Keine Sender gefunden", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -278,7 +286,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub ChangeLogToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ChangeLogToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ChangeLogToolStripMenuItem.Click
         Form12.ShowDialog()
     End Sub
 

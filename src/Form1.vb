@@ -106,9 +106,8 @@ Partial Public Class Form1
                 myline = s.Split(",")
 
                 ' A quoted name containing one comma is split into two pieces. This joins pieces 1
-                ' and 2 without the comma and shifts fields 3..10 down one. Index 11 is not
-                ' shifted. Example: "ARD, Das Erste" becomes "ARD Das Erste" once the quotes are
-                ' stripped below.
+                ' and 2 without the comma and shifts fields 3..12 down one. Example: "ARD, Das
+                ' Erste" becomes "ARD Das Erste" once the quotes are stripped below.
                 If Not myline(1).EndsWith(Chr(34)) Then
                     myline(1) = myline(1) & myline(2)
                     myline(2) = myline(3)
@@ -119,6 +118,8 @@ Partial Public Class Form1
                     myline(7) = myline(8)
                     myline(8) = myline(9)
                     myline(9) = myline(10)
+                    myline(10) = myline(11)
+                    myline(11) = myline(12)
                 End If
 
                 Dim length As Integer
@@ -331,7 +332,7 @@ jump:
         ToolStripStatusLabel6.Text = "     Verschlüsselt : " & CryptedCounter
     End Sub
 
-    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The file is rebuilt from scratch on every close attempt with four key=value lines.
         File.Delete(Application.StartupPath & "\settings.cfg")
         Dim MyWriter As StreamWriter = New StreamWriter(Application.StartupPath & "\settings.cfg")
@@ -372,12 +373,93 @@ jump:
 
     End Sub
 
-    Private Sub Form1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Form1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         ' Pressing K only shows Button14; nothing here hides it again.
         If e.KeyCode = Keys.K Then
             Button14.Visible = True
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' Reads a DVBViewer CSV channel list. The first line names the columns, separated by "," or
+    ''' ";"; they are taken by name without regard to case.
+    ''' </summary>
+    Private Sub DVBViewerCSVConvert(ByVal Datei As String)
+        Dim Kanaele As New List(Of Dictionary(Of String, String))
+        Using Parser As New FileIO.TextFieldParser(Datei, System.Text.Encoding.UTF8)
+            Dim Kopf As String = File.ReadLines(Datei).First
+            Parser.SetDelimiters(If(Kopf.Split(";"c).Length > Kopf.Split(","c).Length, ";", ","))
+            Parser.HasFieldsEnclosedInQuotes = True
+            Dim Spalten() As String = Parser.ReadFields
+            Do Until Parser.EndOfData
+                Dim Felder() As String = Parser.ReadFields
+                Dim Kanal As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+                For s As Integer = 0 To Math.Min(Spalten.Length, Felder.Length) - 1
+                    Kanal(Spalten(s).Trim) = Felder(s).Trim
+                Next
+                Kanaele.Add(Kanal)
+            Loop
+        End Using
+        DVBViewerSchreiben(Datei, Kanaele)
+    End Sub
+
+    ''' <summary>
+    ''' Reads a DVBViewer INI channel export: each [ChannelN] section is one channel, its keys named
+    ''' like the CSV columns.
+    ''' </summary>
+    Private Sub DVBViewerINIConvert(ByVal Datei As String)
+        Dim Kanaele As New List(Of Dictionary(Of String, String))
+        Dim Kanal As Dictionary(Of String, String) = Nothing
+        For Each Zeile As String In File.ReadAllLines(Datei, System.Text.Encoding.UTF8)
+            Zeile = Zeile.Trim
+            If Zeile.StartsWith("[") Then
+                Kanal = Nothing
+                If Zeile.StartsWith("[Channel", StringComparison.OrdinalIgnoreCase) Then
+                    Kanal = New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+                    Kanaele.Add(Kanal)
+                End If
+            ElseIf Kanal IsNot Nothing And Zeile.Contains("=") Then
+                Dim Teil() As String = Zeile.Split(New Char() {"="c}, 2)
+                Kanal(Teil(0).Trim) = Teil(1).Trim
+            End If
+        Next
+        DVBViewerSchreiben(Datei, Kanaele)
+    End Sub
+
+    ''' <summary>
+    ''' Writes the channels as the program's own transponder CSV into the temp folder and points
+    ''' TransponderListeLaden at it. Channels without a name or SID are left out; TP counts each
+    ''' distinct pair of frequency and polarity.
+    ''' </summary>
+    Private Sub DVBViewerSchreiben(ByVal Datei As String, ByVal Kanaele As List(Of Dictionary(Of String, String)))
+        Dim Wert = Function(Kanal As Dictionary(Of String, String), Namen() As String) As String
+                       For Each Name As String In Namen
+                           If Kanal.ContainsKey(Name) AndAlso Kanal(Name) <> "" Then Return Kanal(Name)
+                       Next
+                       Return ""
+                   End Function
+        Dim Ziel As String = Path.Combine(Path.GetTempPath, Path.GetFileNameWithoutExtension(Datei) & "_DVBViewer.csv")
+        Dim Transponder As New List(Of String)
+        Using Writer As New StreamWriter(Ziel, False, New System.Text.UTF8Encoding(False))
+            Writer.WriteLine("""TP"",""NAME"",""FREQ"",""SR"",""POL"",""ONID"",""TSID"",""SID"",""RADIO"",""ENC"",""REF"",""Comment""")
+            For Each Kanal In Kanaele
+                Dim Name As String = Wert(Kanal, {"Name"})
+                Dim SID As String = Wert(Kanal, {"SID", "ServiceID"})
+                If Name = "" Or SID = "" Then Continue For
+                Dim Frequenz As String = Wert(Kanal, {"Frequency"})
+                Dim Polaritaet As String = Wert(Kanal, {"Polarity"})
+                If Not Transponder.Contains(Frequenz & "|" & Polaritaet) Then Transponder.Add(Frequenz & "|" & Polaritaet)
+                Dim Radio As String = Wert(Kanal, {"Radio"})
+                If Not Kanal.ContainsKey("Radio") Then Radio = If(Wert(Kanal, {"VPID"}) = "0", "1", "0")
+                Dim Verschluesselt As String = Wert(Kanal, {"Encrypted", "Scrambled"})
+                Writer.WriteLine("""" & (Transponder.IndexOf(Frequenz & "|" & Polaritaet) + 1) & """,""" & Name & """," & Frequenz & "," & _
+                    Wert(Kanal, {"Symbolrate"}) & "," & Polaritaet & "," & Wert(Kanal, {"NetworkID", "ONID"}) & "," & _
+                    Wert(Kanal, {"TransportStreamID", "TSID"}) & "," & SID & "," & If(Radio = "", "0", Radio) & "," & _
+                    If(Verschluesselt = "", "0", Verschluesselt) & ",0,""" & Wert(Kanal, {"Provider", "Root"}) & """")
+            Next
+        End Using
+        TransponderListeLaden = Ziel
     End Sub
 End Class

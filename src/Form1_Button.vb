@@ -14,7 +14,7 @@ Partial Public Class Form1
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Label4 As System.Windows.Forms.Label
 
-    Private Sub Button4_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button4_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         'Einfügen
         DEintrag = TextBox2.Text
         ' Pads to four digits, so "7" becomes "0007". Empty input or more than four digits stay as
@@ -367,7 +367,7 @@ Ende:
     ''' <summary>
     ''' Leaves edit mode without changing the list.
     ''' </summary>
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         'Abbruch Einfügen
         TextBox2.Enabled = False
         TextBox3.Enabled = False
@@ -379,6 +379,30 @@ Ende:
         Label3.Visible = False
         Label2.Visible = False
         Label4.Visible = False
+    End Sub
+
+    ''' <summary>
+    ''' Enters edit mode for the selected channel, the reverse of Button6_Click. TextBox3 gets the
+    ''' rename, or the station name when there is none.
+    ''' </summary>
+    Private Sub KanalBearbeitenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KanalBearbeitenToolStripMenuItem.Click
+        If ListView3.SelectedItems.Count = 0 Then Exit Sub
+        TextBox2.Text = ListView3.SelectedItems(0).SubItems(0).Text
+        If ListView3.SelectedItems(0).SubItems(2).Text = "" Then
+            TextBox3.Text = ListView3.SelectedItems(0).SubItems(1).Text
+        Else
+            TextBox3.Text = ListView3.SelectedItems(0).SubItems(2).Text
+        End If
+        TextBox2.Enabled = True
+        TextBox3.Enabled = True
+        ListView3.Enabled = False
+        Button4.Enabled = True
+        Button6.Enabled = True
+        Label1.Visible = True
+        Label3.Visible = True
+        Label2.Visible = True
+        Label4.Visible = True
+        TextBox2.Focus()
     End Sub
 
     ''' <summary>
@@ -611,11 +635,11 @@ Ende:
         ListView3.Sorting = SortOrder.Ascending
     End Sub
 
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         Hinzufuegen()
         ListView3.Select()
     End Sub
-    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         SucheHinzufuegen()
     End Sub
 End Class
