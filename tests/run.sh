@@ -5,10 +5,11 @@ cd "$(dirname "$0")/.."
 bash stubs/start.sh
 dotnet build tests/WindowsApplication1.Tests.vbproj -v q -nologo
 cd tests/bin/Debug/net48
-set +e
-MONO_IOMAP=all xvfb-run -a mono xunit.console.exe WindowsApplication1.Tests.dll -noshadow | tee /tmp/xunit.out
-rc=${PIPESTATUS[0]}
-set -e
-sed -nE 's/.*Total: ([0-9]+), Errors: ([0-9]+), Failed: ([0-9]+), Skipped: ([0-9]+).*/\1 \2 \3 \4/p' /tmp/xunit.out |
-  awk '{ print "tests: " ($1 - $2 - $3 - $4) " passed, " ($2 + $3) " failed, " $4 " skipped" }'
-exit $rc
+# Mono's Windows Forms can crash in a finalizer after the runner is done, so the runner's own
+# summary decides the result.
+MONO_IOMAP=all xvfb-run -a mono xunit.console.exe WindowsApplication1.Tests.dll -noshadow -noappdomain 2>&1 | tee /tmp/xunit.out || true
+summary=$(sed -nE 's/.*Total: ([0-9]+), Errors: ([0-9]+), Failed: ([0-9]+), Skipped: ([0-9]+).*/\1 \2 \3 \4/p' /tmp/xunit.out)
+[ -n "$summary" ] || { echo "no test summary"; exit 1; }
+read -r total errors failed skipped <<< "$summary"
+echo "tests: $((total - errors - failed - skipped)) passed, $((errors + failed)) failed, $skipped skipped"
+[ "$total" -gt 0 ] && [ "$((errors + failed))" -eq 0 ]
