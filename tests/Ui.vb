@@ -98,15 +98,18 @@ Friend Module Ui
         Return Sub(f) f.DialogResult = Ergebnis
     End Function
 
-    ''' <summary>Answers a file or folder dialog: the dialog takes the path and closes with OK.</summary>
+    ''' <summary>Answers a file or folder dialog with the path: a file name is typed into the dialog and
+    ''' taken with its accept button, a folder is set as the dialog's choice.</summary>
     Friend Function Picks(ByVal Dialog As CommonDialog, ByVal Pfad As String) As Action(Of Form)
         Return Sub(f)
                    If TypeOf Dialog Is FolderBrowserDialog Then
                        CType(Dialog, FolderBrowserDialog).SelectedPath = Pfad
+                       f.DialogResult = DialogResult.OK
                    Else
-                       CType(Dialog, FileDialog).FileName = Pfad
+                       Dim Feld = GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.Instance Or BindingFlags.NonPublic)
+                       CType(Feld.GetValue(Dialog), ComboBox).Text = Pfad
+                       Click(f.AcceptButton)
                    End If
-                   f.DialogResult = DialogResult.OK
                End Sub
     End Function
 
