@@ -3,6 +3,8 @@
 set -euo pipefail
 cd "$(dirname "$0")/.."
 bash stubs/start.sh
+# The tests change the program's data files beside it, so each run starts from a fresh copy.
+rm -rf tests/bin/Debug/net48
 dotnet build tests/WindowsApplication1.Tests.vbproj -v q -nologo
 cd tests/bin/Debug/net48
 # Mono's Windows Forms can crash in a finalizer after the runner is done, so the runner's own
