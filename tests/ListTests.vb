@@ -29,6 +29,23 @@ Public Class ListTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub Filters_ShowOnlyTheChosenKindOfChannel_AndLockTheirOpposite()
+        Run(Sub()
+                Dim F = WithList(Astra)
+                F.CheckBox3.Checked = True
+                Assert.False(F.CheckBox1.Enabled)
+                Assert.True(F.ListView1.Items.Count > 0)
+                Assert.True(F.ListView1.Items.Cast(Of ListViewItem).All(Function(i) i.SubItems(1).Text = "Ja"))
+                F.CheckBox3.Checked = False
+                F.CheckBox2.Checked = True
+                Assert.True(F.ListView1.Items.Cast(Of ListViewItem).All(Function(i) i.SubItems(6).Text = "Nein"))
+                Assert.Contains("Das Erste HD", F.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+                F.CheckBox2.Checked = False
+                Assert.True(F.CheckBox1.Enabled And F.CheckBox5.Enabled)
+            End Sub)
+    End Sub
+
     Private Shared Function Open(ByVal F As WindowsApplication1.Form1, ByVal Name As String, ByVal Inhalt As String) As String
         Dim Datei = Path.Combine(TempDir(), Name)
         File.WriteAllText(Datei, Inhalt)

@@ -89,4 +89,51 @@ Public Class PresortTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub CloseGaps_AndRenumber_NumberThePresortWithoutHoles()
+        Run(Sub()
+                Dim F = WithList(Astra)
+                Add(F, "Das Erste HD", "arte HD", "ZDF HD")
+                F.ListView3.Items(1).Text = "0004"
+                F.ListView3.Items(2).Text = "0009"
+                F.Button12.PerformClick()
+                Assert.Equal({"0001 Das Erste HD", "0002 arte HD", "0003 ZDF HD"}, Presort(F))
+                F.ListView3.Items(1).Text = "0001"
+                Answer(Says(DialogResult.Yes))
+                F.Button1.PerformClick()
+                Assert.Equal({"0001 Das Erste HD", "0002 arte HD", "0003 ZDF HD"}, Presort(F))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AdvancedOptions_ShowAddAll_WhichAddsTheWholeList()
+        Run(Sub()
+                Dim F = WithList(Astra)
+                Dim Alle = F.ListView1.Items.Count
+                F.ErweiterteOptionenAnzeigenToolStripMenuItem.PerformClick()
+                Assert.True(F.Button14.Visible)
+                F.Button14.PerformClick()
+                Assert.Equal(Alle, F.ListView3.Items.Count)
+                Assert.Equal("0001 Das Erste HD", Presort(F)(0))
+                F.ErweiterteOptionenAnzeigenToolStripMenuItem.PerformClick()
+                Assert.False(F.Button14.Visible)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NewPresort_EmptiesIt_AfterAsking()
+        Run(Sub()
+                Dim F = WithList(Astra)
+                Dim Alle = F.ListView1.Items.Count
+                Add(F, "Das Erste HD")
+                Answer(Says(DialogResult.No))
+                F.NeueVorsortierungToolStripMenuItem.PerformClick()
+                Assert.Equal(1, F.ListView3.Items.Count)
+                Answer(Says(DialogResult.Yes))
+                F.NeueVorsortierungToolStripMenuItem.PerformClick()
+                Assert.Equal(0, F.ListView3.Items.Count)
+                Assert.Equal(Alle, F.ListView1.Items.Count)
+            End Sub)
+    End Sub
+
 End Class
