@@ -269,9 +269,10 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Shows Button14 (add all channels) and TextBox4 (debug key) while the item is checked.
+    ''' Shows Button14 (add all channels) and TextBox4 (debug key) while the item is checked,
+    ''' whether the menu or Einstellungen (Form8) checks it.
     ''' </summary>
-    Private Sub ErweiterteOptionenAnzeigenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ErweiterteOptionenAnzeigenToolStripMenuItem.Click
+    Private Sub ErweiterteOptionenAnzeigenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ErweiterteOptionenAnzeigenToolStripMenuItem.CheckedChanged
         Button14.Visible = ErweiterteOptionenAnzeigenToolStripMenuItem.Checked
         TextBox4.Visible = ErweiterteOptionenAnzeigenToolStripMenuItem.Checked
     End Sub

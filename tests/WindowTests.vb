@@ -92,10 +92,13 @@ Public Class WindowTests
                 Dim F = Main()
                 Answer(Sub(w)
                            CType(w, Form8).CheckBox3.Checked = True
+                           CType(w, Form8).CheckBox4.Checked = True
                            Click(CType(w, Form8).Button1)
                        End Sub)
                 F.EinstellungenToolStripMenuItem.PerformClick()
                 Assert.True(F.VerschlüsselteKanäleAlsUnverschlüsselteImWMCAnzeigenToolStripMenuItem.Checked)
+                Assert.True(F.Button14.Visible)
+                F.ErweiterteOptionenAnzeigenToolStripMenuItem.Checked = False
                 Raise(F, "OnFormClosing", New FormClosingEventArgs(CloseReason.UserClosing, False))
                 Assert.Contains("EncryptedChannels=True", File.ReadAllLines(Path.Combine(Dir, "settings.cfg")))
                 F.VerschlüsselteKanäleAlsUnverschlüsselteImWMCAnzeigenToolStripMenuItem.Checked = False
