@@ -527,6 +527,7 @@ Partial Public Class Form1
             DEintrag1 = ListView3.Items(EventIndex1).Text
             On Error Resume Next
             EventIndex2 = ListView3.SelectedItems(0).Index + 1
+            DEintrag2 = Nothing
             On Error Resume Next
             DEintrag2 = ListView3.Items(EventIndex2).Text
             On Error Resume Next

@@ -165,6 +165,10 @@ Partial Public Class Form1
                         .SubItems.Add(Splits(3))
                         .SubItems.Add(Splits(7))
                         Try
+                            If Not Splits(9).EndsWith(Chr(34)) Then
+                                Splits(9) = Splits(9) & "," & Splits(10)
+                                Array.Copy(Splits, 11, Splits, 10, Splits.Length - 11)
+                            End If
                             Naname = Splits(8).Split("@")
                             .SubItems.Add(Naname(0))
                             .SubItems.Add(Naname(1) & """," & Splits(9) & "," & Splits(10) & "," & Splits(11) & "," & Splits(12) & "," & Splits(13) & "," & Splits(14) & "," & Splits(15) & "," & Splits(16) & "," & Splits(17) & "," & Splits(18) & "," & Splits(19) & ",")

@@ -136,7 +136,6 @@ Partial Public Class Form1
                     Exit Sub
                 ElseIf MBD = "Verschieben" Then
 
-                    ListView3.BeginUpdate()
                     ListView3.SuspendLayout()
                     ' Both sides are four-digit zero-padded strings, so text order equals numeric
                     ' order.
@@ -220,7 +219,6 @@ Partial Public Class Form1
         ' leaves the method or jumps.
         MsgBoxBialog2.ShowDialog()
         If MBD = "Move" Then 'Verschieben
-            ListView3.BeginUpdate()
             ListView3.SuspendLayout()
             If ListView3.SelectedItems(0).Text < DEintrag Then
                 Dim Kanaltester2 As String = DEintrag

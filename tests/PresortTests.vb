@@ -37,6 +37,19 @@ Public Class PresortTests
     End Sub
 
     <Fact>
+    Public Sub NachUnten_IntoTheLastBlock_JoinsIt()
+        Run(Sub()
+                Dim F = WithList(Astra)
+                Add(F, "Das Erste HD", "arte HD", "ZDF HD", "ZDF", "VOX", "ATV")
+                F.ListView3.Items(5).Text = "0005"
+                F.ListView3.SelectedItems.Clear()
+                F.ListView3.Items(3).Selected = True
+                F.Button3.PerformClick()
+                Assert.Equal({"0001 Das Erste HD", "0002 arte HD", "0003 ZDF HD", "0004 VOX", "0004 ATV", "0004 ZDF"}, Presort(F))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub EditItem_RenamesTheChannel()
         Run(Sub()
                 Dim F = WithList(Astra)
@@ -86,6 +99,21 @@ Public Class PresortTests
                 Answer(Sub(w) Click(CType(w, WindowsApplication1.MsgBoxBialog2).Insert_Button))
                 F.Button4.PerformClick()
                 Assert.Equal({"0002 arte HD", "0003 ZDF HD", "0009 Das Erste HD"}, Presort(F))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EditItem_FreeNumber_Move_ShiftsTheChannelsBetween()
+        Run(Sub()
+                Dim F = WithList(Astra)
+                Add(F, "Das Erste HD", "arte HD", "ZDF HD", "ZDF")
+                F.ListView3.SelectedItems.Clear()
+                F.ListView3.Items(1).Selected = True
+                F.KanalBearbeitenToolStripMenuItem.PerformClick()
+                F.TextBox2.Text = "9"
+                Answer(Sub(w) Click(CType(w, WindowsApplication1.MsgBoxBialog2).Move_Button))
+                F.Button4.PerformClick()
+                Assert.Equal({"0001 Das Erste HD", "0002 ZDF HD", "0003 ZDF", "0009 arte HD"}, Presort(F))
             End Sub)
     End Sub
 

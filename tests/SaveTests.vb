@@ -6,7 +6,7 @@ Public Class SaveTests
     Public Sub SavePresort_WritesTheCsv_AndLoadingItBringsTheChannelsBack()
         Run(Sub()
                 Dim F = WithList(Astra)
-                Add(F, "Das Erste HD", "ZDF HD")
+                Add(F, "Das Erste HD", "ZDF HD", "ARD Das Erste")
                 Dim Datei = Path.Combine(TempDir(), "vorsortierung.csv")
                 Answer(Picks(F.SaveFileDialog1, Datei), Says(DialogResult.No), Says(DialogResult.OK))
                 F.Button7.PerformClick()
@@ -16,9 +16,12 @@ Public Class SaveTests
                 F.ListView3.Items.Clear()
                 Answer(Picks(F.OpenFileDialog1, Datei))
                 F.VorsortierungLadenToolStripMenuItem.PerformClick()
-                Assert.Equal({"0001 Das Erste HD", "0002 ZDF HD"}, Presort(F))
+                Assert.Equal({"0001 Das Erste HD", "0002 ZDF HD", "0003 ARD Das Erste"}, Presort(F))
                 Assert.Equal(Astra, F.ListView3.Items(1).SubItems(9).Text)
+                Assert.Equal("11836", F.ListView3.Items(2).SubItems(4).Text)
+                Assert.StartsWith("""3"",""ARD, Das Erste"",11836,", F.ListView3.Items(2).SubItems(10).Text)
                 Assert.DoesNotContain("ZDF HD", F.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+                Assert.DoesNotContain("ARD Das Erste", F.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
             End Sub)
     End Sub
 
