@@ -25,49 +25,49 @@ Partial Public Class Form1
 
                 geteilt = zeile.split("=")
 
-                If geteilt(0) = "TPUpdate" And geteilt(1) = True Then
+                If geteilt(0) = "TPUpdate" AndAlso geteilt(1) = True Then
 
                     BeimStartPrüfenObNeueTransponderlistenZurVerfügungStehenToolStripMenuItem.CheckState = CheckState.Checked
 
                 End If
 
-                If geteilt(0) = "TPUpdate" And geteilt(1) = False Then
+                If geteilt(0) = "TPUpdate" AndAlso geteilt(1) = False Then
 
                     BeimStartPrüfenObNeueTransponderlistenZurVerfügungStehenToolStripMenuItem.CheckState = CheckState.Unchecked
 
                 End If
 
-                If geteilt(0) = "EmptySlots" And geteilt(1) = True Then
+                If geteilt(0) = "EmptySlots" AndAlso geteilt(1) = True Then
 
                     LückenInVorsortierungAutomatischSchließenToolStripMenuItem.CheckState = CheckState.Checked
 
                 End If
 
-                If geteilt(0) = "EmptySlots" And geteilt(1) = False Then
+                If geteilt(0) = "EmptySlots" AndAlso geteilt(1) = False Then
 
                     LückenInVorsortierungAutomatischSchließenToolStripMenuItem.CheckState = CheckState.Unchecked
 
                 End If
 
-                If geteilt(0) = "EncryptedChannels" And geteilt(1) = True Then
+                If geteilt(0) = "EncryptedChannels" AndAlso geteilt(1) = True Then
 
                     VerschlüsselteKanäleAlsUnverschlüsselteImWMCAnzeigenToolStripMenuItem.CheckState = CheckState.Checked
 
                 End If
 
-                If geteilt(0) = "EncryptedChannels" And geteilt(1) = False Then
+                If geteilt(0) = "EncryptedChannels" AndAlso geteilt(1) = False Then
 
                     VerschlüsselteKanäleAlsUnverschlüsselteImWMCAnzeigenToolStripMenuItem.CheckState = CheckState.Unchecked
 
                 End If
 
-                If geteilt(0) = "AdvancedOptions" And geteilt(1) = True Then
+                If geteilt(0) = "AdvancedOptions" AndAlso geteilt(1) = True Then
 
                     ErweiterteOptionenAnzeigenToolStripMenuItem.CheckState = CheckState.Checked
 
                 End If
 
-                If geteilt(0) = "AdvancedOptions" And geteilt(1) = False Then
+                If geteilt(0) = "AdvancedOptions" AndAlso geteilt(1) = False Then
 
                     ErweiterteOptionenAnzeigenToolStripMenuItem.CheckState = CheckState.Unchecked
 
@@ -191,7 +191,8 @@ Partial Public Class Form1
 
             ' Prüfe Readline auf größere String wert
 
-            If VersionsCheckServer > VersionsCheck Then
+            ' Only a version number such as 0.7.0.2 goes into the setup's download URL.
+            If System.Version.TryParse(VersionsCheckServer, Nothing) AndAlso VersionsCheckServer > VersionsCheck Then
 
                 Dim MsgNeueVersion As MsgBoxResult = MsgBox("Es ist eine neue Version vorhanden, bitte laden Sie sich die neue Version herunter ! Möchten Sie die neue Version jetzt herunterladen ?", MsgBoxStyle.YesNo, "Neue Version verfügbar...")
 
@@ -537,6 +538,7 @@ Partial Public Class Form1
 
         For teilzaehler = 0 To ListView2.SelectedItems.Count - 1
 
+            reader.Close()
             reader = New StreamReader(TransponderListeLaden, Encoding.UTF8)
 
             Try
@@ -563,7 +565,7 @@ Partial Public Class Form1
             Catch ex As Exception
 
                 Dim Log As StreamWriter
-                Log = New StreamWriter(Application.StartupPath & "\DDCGLog.txt")
+                Log = New StreamWriter(Application.StartupPath & "\DDCGLog.txt", True)
                 Log.WriteLine(Now & ": " & ex.ToString)
                 Log.Close()
 
@@ -632,7 +634,7 @@ Partial Public Class Form1
                             treffer2 = ListView3.Items.Count - 1
                             RefID = ListView3.Items(treffer2).SubItems(0).Text
                             RefID += 1
-                            pos = treffer2 + 1
+                            pos = treffer2
 
                         End If
 
@@ -641,7 +643,7 @@ Partial Public Class Form1
                             ListView3.MultiSelect = True
                             Dim post As Integer = ListView3.Items.Count - 1
                             RefID = ListView3.Items(post).SubItems(0).Text
-                            pos = post + 1
+                            pos = post
 
                         End If
 
@@ -709,7 +711,7 @@ Partial Public Class Form1
             Catch ex As Exception
 
                 Dim Log As StreamWriter
-                Log = New StreamWriter(Application.StartupPath & "\DDCGLog.txt")
+                Log = New StreamWriter(Application.StartupPath & "\DDCGLog.txt", True)
                 Log.WriteLine(Now & ": " & ex.ToString)
                 Log.Close()
 
@@ -729,7 +731,7 @@ Partial Public Class Form1
         Catch ex As Exception
 
             Dim Log As StreamWriter
-            Log = New StreamWriter(Application.StartupPath & "\DDCGLog.txt")
+            Log = New StreamWriter(Application.StartupPath & "\DDCGLog.txt", True)
             Log.WriteLine(Now & ": " & ex.ToString)
             Log.Close()
 

@@ -73,6 +73,7 @@ Partial Public Class Form1
         Dim Eintrag1 As String
         Dim Eintrag2 As String
         Dim Eintrag3 As String
+        Dim Eintrag4 As String
         Eintrag = ListView3.Items(event1).SubItems(0).Text
         Eintrag1 = ListView3.Items(event1 - 1).SubItems(0).Text
         ' Rows above the first or below the last throw here, and Resume Next leaves that variable
@@ -83,7 +84,7 @@ Partial Public Class Form1
         On Error Resume Next
         Eintrag3 = ListView3.Items(event1 + 1).SubItems(0).Text
         On Error Resume Next
-        Eintrag3 = ListView3.Items(event1 + 2).SubItems(0).Text
+        Eintrag4 = ListView3.Items(event1 + 2).SubItems(0).Text
 
         ' Adding a number to a String converts the text, so this compares numerically: "0005"
         ' equals "0004" + 1. The second test is a text compare and relies on four-digit padding.
@@ -648,7 +649,7 @@ Partial Public Class Form1
             DEintrag = ListView3.Items(EventIndex1).SubItems(0).Text
             DEintrag = DEintrag - 1
             NullGen(DEintrag)
-            ListView3.Items(EventIndex2).SubItems(0).Text = DEintrag
+            ListView3.Items(EventIndex1).SubItems(0).Text = DEintrag
             ListView3.Select()
             ListView3.SelectedItems(0).EnsureVisible()
             Exit Sub

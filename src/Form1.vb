@@ -36,9 +36,9 @@ Partial Public Class Form1
 
             Dim MyReader6 As New StreamReader(TransponderListeLaden)
 
-            ' An empty file gives Nothing here. StartsWith then throws, the Catch swallows it and
-            ' loading continues unconverted.
+            ' An empty file gives Nothing here; it is read as an empty first line.
             TPWahl = MyReader6.ReadLine
+            If TPWahl Is Nothing Then TPWahl = ""
             If TPWahl.StartsWith("Root") Then
                 ' The reader is closed before the converter gets the same path, so this handle
                 ' does not hold the file open.
@@ -51,15 +51,12 @@ Partial Public Class Form1
             End If
             MyReader6.Close()
 
-        Catch
+        Catch ex As Exception
+            Dim MyWriter6 As StreamWriter = New StreamWriter(Application.StartupPath & "\DDCGLog.txt", True)
+            MyWriter6.WriteLine(Now & ": " & ex.ToString)
+            MyWriter6.Close()
         End Try
 
-
-        ListView1.BeginUpdate()
-        ListView1.SuspendLayout()
-        ListView4.BeginUpdate()
-        ListView4.SuspendLayout()
-        ListView1.Enabled = False
 
         Dim Reader As StreamReader
         Try
@@ -77,11 +74,17 @@ Partial Public Class Form1
 
             Reader = New StreamReader(TransponderListeLaden, System.Text.Encoding.UTF8)
         Catch ex As Exception
-            Dim MyWriter6 As StreamWriter = New StreamWriter(Application.StartupPath & "\DDCGLog.txt")
+            Dim MyWriter6 As StreamWriter = New StreamWriter(Application.StartupPath & "\DDCGLog.txt", True)
             MyWriter6.WriteLine(Now & ": " & ex.ToString)
             MyWriter6.Close()
             Exit Sub
         End Try
+
+        ListView1.BeginUpdate()
+        ListView1.SuspendLayout()
+        ListView4.BeginUpdate()
+        ListView4.SuspendLayout()
+        ListView1.Enabled = False
 
         Panel1.Visible = True
 
@@ -192,7 +195,7 @@ Partial Public Class Form1
                             End If
                         End If
                     Catch ex As Exception
-                        Dim MyWriter6 As StreamWriter = New StreamWriter(Application.StartupPath & "\DDCGLog.txt")
+                        Dim MyWriter6 As StreamWriter = New StreamWriter(Application.StartupPath & "\DDCGLog.txt", True)
                         MyWriter6.WriteLine(Now & ": " & ex.ToString)
                         MyWriter6.Close()
                     End Try
@@ -248,9 +251,8 @@ jump:
                 ToolStripProgressBar2.PerformStep()
             Loop Until s Is Nothing
         Catch ex8 As Exception
-            ' The log file is recreated each time, so only the latest exception is kept. Execution
-            ' continues to the presort pass with whatever rows were loaded.
-            Dim MyWriter6 As StreamWriter = New StreamWriter(Application.StartupPath & "\DDCGLog.txt")
+            ' Execution continues to the presort pass with whatever rows were loaded.
+            Dim MyWriter6 As StreamWriter = New StreamWriter(Application.StartupPath & "\DDCGLog.txt", True)
             MyWriter6.WriteLine(Now & ": " & ex8.ToString)
             MyWriter6.Close()
             Reader.Close()

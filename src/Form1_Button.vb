@@ -53,9 +53,7 @@ Partial Public Class Form1
                             End If
                         End If
                     Catch ex As Exception
-                        ' This StreamWriter constructor overwrites the file, so the log holds only
-                        ' the latest exception.
-                        Dim DDCGlog As New IO.StreamWriter(Application.StartupPath + "\DDCGLog.txt")
+                        Dim DDCGlog As New IO.StreamWriter(Application.StartupPath + "\DDCGLog.txt", True)
                         DDCGlog.WriteLine(Now + ": " + ex.ToString)
                         DDCGlog.Close()
                     End Try
@@ -70,7 +68,7 @@ Partial Public Class Form1
                             End If
                         End If
                     Catch ex As Exception
-                        Dim DDCGlog As New IO.StreamWriter(Application.StartupPath + "\DDCGLog.txt")
+                        Dim DDCGlog As New IO.StreamWriter(Application.StartupPath + "\DDCGLog.txt", True)
                         DDCGlog.WriteLine(Now + ": " + ex.ToString)
                         DDCGlog.Close()
                     End Try
@@ -230,7 +228,7 @@ Partial Public Class Form1
                         V1Channel = ListView3.Items(V1).Text
 
                     Catch ex As Exception
-                        Dim DDCGlog As New IO.StreamWriter(Application.StartupPath + "\DDCGLog.txt")
+                        Dim DDCGlog As New IO.StreamWriter(Application.StartupPath + "\DDCGLog.txt", True)
                         DDCGlog.WriteLine(Now + ": " + ex.ToString)
                         DDCGlog.Close()
                         V1Channel = Nothing
@@ -265,9 +263,10 @@ Partial Public Class Form1
                     If V1Channel = Channel + 1 Or V1Channel = Channel Then
                         Kanalrunter2()
                     Else
-                        ' Otherwise the row jumps to just below the next number: with the selected
-                        ' row at 0005 and the next at 0009, it becomes 8.
-                        Channel = V1Channel - 1
+                        ' Otherwise the row jumps to just below the next number, or to the target
+                        ' if that comes first: with the selected row at 0005 and the next at 0009,
+                        ' it becomes 8.
+                        Channel = Math.Min(V1Channel - 1, CInt(Kanaltester2))
                         NullGen2(Channel)
                         ListView3.SelectedItems(0).Text = Channel
                     End If
@@ -298,9 +297,10 @@ Partial Public Class Form1
                 Dim Kanaltester2 As String = DEintrag
                 Do
                     V1 = ListView3.SelectedItems(0).Index - 1
-                    V1Channel = ListView3.Items(V1).Text
+                    ' The first row has no row above; it only counts down.
+                    If V1 >= 0 Then V1Channel = ListView3.Items(V1).Text
                     Channel = ListView3.SelectedItems(0).Text
-                    If V1Channel = Channel - 1 Then
+                    If V1 >= 0 AndAlso V1Channel = Channel - 1 Then
                         Kanalrauf4()
                     Else
                         Channel = Channel - 1
@@ -426,7 +426,7 @@ Ende:
                 ' be opened, the whole method ends.
                 TransInfoLoad = New StreamReader(TransponderListeLaden, Encoding.UTF8)
             Catch ex As Exception
-                Dim DDCGlog As New IO.StreamWriter(Application.StartupPath + "\DDCGLog.txt")
+                Dim DDCGlog As New IO.StreamWriter(Application.StartupPath + "\DDCGLog.txt", True)
                 DDCGlog.WriteLine(Now + ": " + ex.ToString)
                 DDCGlog.Close()
                 Exit Sub
@@ -452,7 +452,7 @@ Ende:
                     g3 = ComboBox1.Text
                 End If
             Catch ex As Exception
-                Dim DDCGlog As New IO.StreamWriter(Application.StartupPath + "\DDCGLog.txt")
+                Dim DDCGlog As New IO.StreamWriter(Application.StartupPath + "\DDCGLog.txt", True)
                 DDCGlog.WriteLine(Now + ": " + ex.ToString)
                 DDCGlog.Close()
                 Exit Sub
@@ -572,6 +572,7 @@ Ende:
                             Add.SubItems.Add(g3)
                             Add.SubItems.Add(GetAllFromTrans)
                             ' Only the first matching line is used per station.
+                            TransInfoLoad.Close()
                             GoTo Ende
                         End If
                         If Teiler(8) = "0" Then
@@ -592,12 +593,13 @@ Ende:
                         ProofTransponderRohdaten = GetAllFromTrans
                         ' Leaves after the first match, so the selection and the ListView1 removal
                         ' below are skipped.
+                        TransInfoLoad.Close()
                         Exit Sub
                     End If
                 Loop Until GetAllFromTrans Is Nothing
             Catch ex As Exception
 
-                Dim DDCGlog As New IO.StreamWriter(Application.StartupPath + "\DDCGLog.txt")
+                Dim DDCGlog As New IO.StreamWriter(Application.StartupPath + "\DDCGLog.txt", True)
                 DDCGlog.WriteLine(Now + ": " + ex.ToString)
                 DDCGlog.Close()
                 TransInfoLoad.Close()
@@ -617,7 +619,7 @@ Ende:
             ListView3.Items(Index + 1).Selected = True
             ListView3.Select()
         Catch ex As Exception
-            Dim DDCGlog As New IO.StreamWriter(Application.StartupPath + "\DDCGLog.txt")
+            Dim DDCGlog As New IO.StreamWriter(Application.StartupPath + "\DDCGLog.txt", True)
             DDCGlog.WriteLine(Now + ": " + ex.ToString)
             DDCGlog.Close()
             ListView3.Items(Index).Selected = True

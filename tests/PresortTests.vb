@@ -114,6 +114,22 @@ Public Class PresortTests
                 Answer(Sub(w) Click(CType(w, WindowsApplication1.MsgBoxBialog2).Move_Button))
                 F.Button4.PerformClick()
                 Assert.Equal({"0001 Das Erste HD", "0002 ZDF HD", "0003 ZDF", "0009 arte HD"}, Presort(F))
+                ' Down to a number before the next one's, and up past the first row's number.
+                Dim Bewegen = Sub(Zeile As Integer, Nummer As String)
+                                  F.ListView3.SelectedItems.Clear()
+                                  F.ListView3.Items(Zeile).Selected = True
+                                  F.KanalBearbeitenToolStripMenuItem.PerformClick()
+                                  F.TextBox2.Text = Nummer
+                                  Answer(Sub(w) Click(CType(w, WindowsApplication1.MsgBoxBialog2).Move_Button))
+                                  F.Button4.PerformClick()
+                              End Sub
+                Bewegen(0, "5")
+                Assert.Equal({"0001 ZDF HD", "0002 ZDF", "0005 Das Erste HD", "0009 arte HD"}, Presort(F))
+                F.ListView3.SelectedItems.Clear()
+                F.ListView3.Items(0).Selected = True
+                Key(F.ListView3, Keys.Delete)
+                Bewegen(1, "1")
+                Assert.Equal({"0001 Das Erste HD", "0003 ZDF", "0009 arte HD"}, Presort(F))
             End Sub)
     End Sub
 

@@ -26,6 +26,15 @@ Public Class StartTests
                 Dim Erste = Row(F.ListView1, "Das Erste HD")
                 Assert.Equal({"Das Erste HD", "Nein", "11494", "1", "1019", "10301", "Nein", "ARD"}, Erste.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text).ToArray())
                 Assert.Contains("ARD", F.ComboBox3.Items.Cast(Of Object).Select(Function(o) CStr(o)))
+                ' A list whose file is missing leaves the channel list usable.
+                Dim Fehlt = Path.Combine(Dir, "TPLists", "KabelBW.csv")
+                File.Move(Fehlt, Fehlt & ".weg")
+                Try
+                    WithList("KabelBW")
+                    Assert.True(F.ListView1.Enabled)
+                Finally
+                    File.Move(Fehlt & ".weg", Fehlt)
+                End Try
             End Sub)
     End Sub
 
