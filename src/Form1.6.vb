@@ -15,7 +15,7 @@ Partial Public Class Form1
                 If CheckBox4.Checked = True And .Items(n).SubItems(1).Text = "Nein" And .Items(n).SubItems(6).Text = "Nein" Then .Items(n).ForeColor = Color.Green
                 If CheckBox4.Checked = True And .Items(n).SubItems(1).Text = "Ja" And .Items(n).SubItems(6).Text = "Ja" Then .Items(n).ForeColor = Color.DarkGoldenrod
                 If CheckBox4.Checked = False Then .Items(n).ForeColor = Color.Black
-                If CheckBox4.Checked = False Then .Items(n).Font = New Font(.Font, FontStyle.Regular)
+                If CheckBox4.Checked = False Then .Items(n).Font = .Font
 
             End With
 
@@ -27,7 +27,7 @@ Partial Public Class Form1
                 If CheckBox4.Checked = True And .Items(n).SubItems(1).Text = "Nein" And .Items(n).SubItems(6).Text = "Nein" Then .Items(n).ForeColor = Color.Green
                 If CheckBox4.Checked = True And .Items(n).SubItems(1).Text = "Ja" And .Items(n).SubItems(6).Text = "Ja" Then .Items(n).ForeColor = Color.DarkGoldenrod
                 If CheckBox4.Checked = False Then .Items(n).ForeColor = Color.Black
-                If CheckBox4.Checked = False Then .Items(n).Font = New Font(.Font, FontStyle.Regular)
+                If CheckBox4.Checked = False Then .Items(n).Font = .Font
             End With
         Next
     End Sub
@@ -95,7 +95,7 @@ Partial Public Class Form1
             Try
                 DatenHandle = New IO.StreamReader(OpenFileDialog1.FileName, System.Text.Encoding.UTF8)
             Catch ex As Exception
-                Dim logging As New IO.StreamWriter(Application.StartupPath & "\DDCGLog.txt")
+                Dim logging As New IO.StreamWriter(Application.StartupPath & "\DDCGLog.txt", True)
                 logging.WriteLine(Now & ": " & ex.ToString)
                 logging.Close()
                 MsgBox("Datei konnte nicht geöffnet werden")
@@ -110,6 +110,7 @@ Partial Public Class Form1
                 Do
                 x = x + 1
                 s = DatenHandle.ReadLine
+                If s Is Nothing Then Exit Do
                 Splits = s.Split(",")
 
 
@@ -175,7 +176,7 @@ Partial Public Class Form1
 
                             ListView3.Items(x - 1).SubItems(4).Text = Splits(10)
                         Catch ex As Exception
-                            Dim logging As New IO.StreamWriter(Application.StartupPath & "\DDCGLog.txt")
+                            Dim logging As New IO.StreamWriter(Application.StartupPath & "\DDCGLog.txt", True)
                             logging.WriteLine(Now & ": " & ex.ToString)
                             logging.Close()
                         End Try
@@ -185,7 +186,7 @@ Partial Public Class Form1
 
             Loop Until s Is Nothing
             Catch ex As Exception
-                Dim logging As New IO.StreamWriter(Application.StartupPath & "\DDCGLog.txt")
+                Dim logging As New IO.StreamWriter(Application.StartupPath & "\DDCGLog.txt", True)
                 logging.WriteLine(Now & ": " & ex.ToString)
                 logging.Close()
                 DatenHandle.Close()
@@ -318,8 +319,7 @@ Partial Public Class Form1
         Splits = strURL.Split("/")
         Strfile = Splits(Splits.GetUpperBound(0))
         Dim strFolder As String = Application.StartupPath & "\TPUpdate\"
-        DownloadItem(strURL, Strfile, strFolder)
-        UpgradeCheck()
+        If DownloadItem(strURL, Strfile, strFolder) Then UpgradeCheck()
     End Sub
 
 
@@ -362,24 +362,29 @@ Partial Public Class Form1
         Splits = strURL.Split("/")
         Strfile = Splits(Splits.GetUpperBound(0))
         Dim strFolder As String = Application.StartupPath & "\TPUpdate\"
-        DownloadItem(strURL, Strfile, strFolder)
+        If DownloadItem(strURL, Strfile, strFolder) = False Then Exit Sub
         Dim List As IO.StreamReader = New IO.StreamReader(Application.StartupPath & "\TPUpdate\filelist.ddc")
-        IO.Directory.Delete(Application.StartupPath & "\TPLists", True)
-        IO.Directory.CreateDirectory(Application.StartupPath & "\TPLists")
+        ' The new lists are gathered in TPUpdate\TPLists; they replace TPLists only when all have come.
+        IO.Directory.CreateDirectory(Application.StartupPath & "\TPUpdate\TPLists")
         Dim NextFile As String
         Try
             Do
                 NextFile = List.ReadLine
-                If NextFile = Nothing Then
+                If NextFile Is Nothing Then
                     Exit Do
                 End If
-                If IsInFolder(Application.StartupPath & "\TPLists\", NextFile) Then
-                    DownloadItem("http://download.vendor.example/download/ddtool/ddcg/" & Check & "/" & NextFile, NextFile, Application.StartupPath & "\TPLists\")
+                If IsInFolder(Application.StartupPath & "\TPUpdate\TPLists\", NextFile) Then
+                    If DownloadItem("http://download.vendor.example/download/ddtool/ddcg/" & Check & "/" & NextFile, NextFile, Application.StartupPath & "\TPUpdate\TPLists\") = False Then Throw New IO.IOException(NextFile)
                 End If
             Loop
         Catch
+            List.Close()
+            IO.Directory.Delete(Application.StartupPath & "\TPUpdate\TPLists", True)
+            Exit Sub
         End Try
         List.Close()
+        IO.Directory.Delete(Application.StartupPath & "\TPLists", True)
+        IO.Directory.Move(Application.StartupPath & "\TPUpdate\TPLists", Application.StartupPath & "\TPLists")
         If TPUpdateDebug = False Then
             IO.File.Delete(Application.StartupPath & "\TPUpdate\lastUpgrade.txt")
             IO.File.Move(Application.StartupPath & "\TPUpdate\upgradeCheck.txt", Application.StartupPath & "\TPUpdate\lastUpgrade.txt")
@@ -410,13 +415,14 @@ Partial Public Class Form1
             Return False
         End Try
     End Function
-    Private Sub DownloadItem(ByVal sURL As String, ByVal strFile As String, ByVal strFolder As String)
+    Private Function DownloadItem(ByVal sURL As String, ByVal strFile As String, ByVal strFolder As String) As Boolean
         Dim bin As IO.BinaryReader
+        Dim output As IO.FileStream
         Dim sBuffer As Byte() = New [Byte](1024) {}
         Try
             Dim request As System.Net.HttpWebRequest = DirectCast(System.Net.WebRequest.Create(sURL), System.Net.HttpWebRequest)
             Dim response As System.Net.HttpWebResponse = DirectCast(request.GetResponse(), System.Net.HttpWebResponse)
-            Dim output As IO.FileStream = New IO.FileStream(strFolder & "\" & strFile, IO.FileMode.Create)
+            output = New IO.FileStream(strFolder & "\" & strFile, IO.FileMode.Create)
             bin = New IO.BinaryReader(response.GetResponseStream())
             Dim writer As IO.BinaryWriter = New IO.BinaryWriter(output)
             Dim size As Integer
@@ -427,8 +433,11 @@ Partial Public Class Form1
             writer.Close()
             bin.Close()
             output.Close()
+            Return True
         Catch ex As Exception
-            Dim logging As New IO.StreamWriter(Application.StartupPath & "\DDCGLog.txt")
+            If bin IsNot Nothing Then bin.Close()
+            If output IsNot Nothing Then output.Close()
+            Dim logging As New IO.StreamWriter(Application.StartupPath & "\DDCGLog.txt", True)
             logging.WriteLine(Now & ": " & ex.ToString)
             logging.Close()
             If Hardcore = True Then
@@ -438,7 +447,8 @@ Partial Public Class Form1
             If Hardcore = False Then
                 MessageBox.Show("Updateüberprüfung fehlgeschlagen ! Um automatische Updates zu erhalten, benötigen Sie eine aktive Internetverbindung !", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
             End If
+            Return False
 
         End Try
-    End Sub
+    End Function
 End Class

@@ -41,7 +41,7 @@ Partial Public Class Form1
 
             Dim hrq As HttpWebRequest = WebRequest.Create(sURL)
             Dim hrs As HttpWebResponse = hrq.GetResponse()
-            Form5.ProgressBar1.Maximum = hrs.ContentLength
+            Form5.ProgressBar1.Maximum = Math.Max(hrs.ContentLength, 0)
 
             fs = New FileStream(strFolder & "\" & strFile, FileMode.Create)
             r = New BinaryReader(hrs.GetResponseStream)
@@ -51,7 +51,7 @@ Partial Public Class Form1
                 iReadSize = r.Read(ByteArray, 0, 1024)
                 w.Write(ByteArray, 0, iReadSize)
 
-                Form5.ProgressBar1.Value += iReadSize
+                Form5.ProgressBar1.Value = Math.Min(Form5.ProgressBar1.Value + iReadSize, Form5.ProgressBar1.Maximum)
 
                 Form5.ProgressBar1.Update()
 
@@ -69,10 +69,12 @@ Partial Public Class Form1
             r.Close()
             fs.Close()
 
-            Form2.Close()
+            Form5.Close()
 
         Catch ex As Exception
-            Dim writer As New StreamWriter(Application.StartupPath & "\DDCGLog.txt")
+            If r IsNot Nothing Then r.Close()
+            If fs IsNot Nothing Then fs.Close()
+            Dim writer As New StreamWriter(Application.StartupPath & "\DDCGLog.txt", True)
             writer.WriteLine(Now & ": " & ex.ToString) ' For debugging use only.
             writer.Close()
             Form5.Close()
@@ -188,8 +190,7 @@ Partial Public Class Form1
             fileNameSplit = fileName.Split("/")
             TPShortName = fileNameSplit(fileNameSplit.GetUpperBound(0))
             TPLocalFile = Application.StartupPath & "\TPUpdate\"
-            DownloadItem(ffUp, TPShortName, TPLocalFile)
-            UpgradeCheck()
+            If DownloadItem(ffUp, TPShortName, TPLocalFile) Then UpgradeCheck()
 
         Else
 
@@ -234,13 +235,13 @@ Partial Public Class Form1
             End If
 
         Catch ex As Exception
-            Dim writer As New StreamWriter(Application.StartupPath & "\DDCGLog.txt")
+            Dim writer As New StreamWriter(Application.StartupPath & "\DDCGLog.txt", True)
             writer.WriteLine(Now & ": " & ex.ToString) ' For debugging use only.
             writer.Close()
         End Try
 
         Try
-            For i As Integer = 0 To ListView3.Items.Count - 1
+            For i As Integer = 0 To ListView3.Items.Count - 2
 
                 NreA = CStr(ListView3.Items(i).SubItems(0).Text + 1)
 
@@ -281,7 +282,7 @@ Partial Public Class Form1
             Next
 
         Catch ex As Exception
-            Dim writer As New StreamWriter(Application.StartupPath & "\DDCGLog.txt")
+            Dim writer As New StreamWriter(Application.StartupPath & "\DDCGLog.txt", True)
             writer.WriteLine(Now & ": " & ex.ToString) ' For debugging use only.
             writer.Close()
         End Try
@@ -403,6 +404,7 @@ Partial Public Class Form1
         Dim Quelle As String
 
         C = 0
+        If ListView3.Items.Count > 0 Then C = ListView3.Items(ListView3.Items.Count - 1).Text
 
 
         ListView1.Items.Clear()
@@ -423,15 +425,15 @@ Partial Public Class Form1
         Dim obj1 As New System.IO.StreamReader(TransponderListeLaden)
 
 
-        Zeile = obj1.ReadLine()
-        Zeilen = Zeile.Split(",")
-
-
         Try
+
+            Zeile = obj1.ReadLine()
+            Zeilen = Zeile.Split(",")
 
             Do
 
                 Zeile = obj1.ReadLine()
+                If Zeile Is Nothing Then Exit Do
                 Zeilen = Zeile.Split(",")
 
 
@@ -465,7 +467,7 @@ Partial Public Class Form1
                 Dim ListviewEintrag As ListViewItem
 
                 ListviewEintrag = ListView3.Items.Add(DEintrag)
-                Zeilen(1).Replace(Chr(34), "")
+                Zeilen(1) = Zeilen(1).Replace(Chr(34), "")
                 ListviewEintrag.SubItems.Add(Zeilen(1))
                 ListviewEintrag.SubItems.Add("")
                 ListviewEintrag.SubItems.Add(Zeilen(8))
@@ -484,11 +486,12 @@ Partial Public Class Form1
 
             Loop
         Catch ex As Exception
-            Dim writer As New StreamWriter(Application.StartupPath & "\DDCGLog.txt")
+            Dim writer As New StreamWriter(Application.StartupPath & "\DDCGLog.txt", True)
             writer.WriteLine(Now & ": " & ex.ToString) ' For debugging use only.
             writer.Close()
             obj1.Close()
         End Try
+        obj1.Close()
 
     End Sub
 

@@ -143,6 +143,9 @@ Public Class PresortTests
                 F.Button14.PerformClick()
                 Assert.Equal(Alle, F.ListView3.Items.Count)
                 Assert.Equal("0001 Das Erste HD", Presort(F)(0))
+                ' Added again, the list is appended after the last number.
+                F.Button14.PerformClick()
+                Assert.Equal((Alle + 1).ToString("0000") & " Das Erste HD", Presort(F)(Alle))
                 F.ErweiterteOptionenAnzeigenToolStripMenuItem.PerformClick()
                 Assert.False(F.Button14.Visible)
             End Sub)
