@@ -315,10 +315,9 @@ Partial Public Class Form1
                     AstraPower1 = "ReloadList"
                 End If
             Catch ex As Exception
-                ' This StreamWriter overwrites DDCGLog.txt, so the log holds only the last error.
                 ' Leaving here skips the removal below, so no selected item is removed, while
                 ' channels already copied to ListView1 stay there.
-                Dim logWriter As New System.IO.StreamWriter(Application.StartupPath & "\DDCGLog.txt")
+                Dim logWriter As New System.IO.StreamWriter(Application.StartupPath & "\DDCGLog.txt", True)
                 logWriter.WriteLine(Now & ": " & ex.ToString)
                 logWriter.Close()
                 Exit Sub
@@ -375,7 +374,7 @@ Partial Public Class Form1
             X3 = ListView3.SelectedItems(0).Index
 
         Catch ex As Exception
-            Dim logWriter As New System.IO.StreamWriter(Application.StartupPath & "\DDCGLog.txt")
+            Dim logWriter As New System.IO.StreamWriter(Application.StartupPath & "\DDCGLog.txt", True)
             logWriter.WriteLine(Now & ": " & ex.ToString)
             logWriter.Close()
         End Try
@@ -397,7 +396,7 @@ Partial Public Class Form1
             Catch
             End Try
 
-            Dim logWriter As New System.IO.StreamWriter(Application.StartupPath & "\DDCGLog.txt")
+            Dim logWriter As New System.IO.StreamWriter(Application.StartupPath & "\DDCGLog.txt", True)
             logWriter.WriteLine(Now & ": " & ex.ToString)
             logWriter.Close()
         End Try
@@ -451,6 +450,7 @@ Partial Public Class Form1
         Dim reader2 As New StreamReader(Application.StartupPath & "\TPLists\TPLoad.ini", System.Text.Encoding.UTF8)
 
         If ComboBox1.Text = Nothing Then
+            reader2.Close()
             Exit Sub
         Else
 

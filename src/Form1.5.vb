@@ -33,9 +33,7 @@ Partial Public Class Form1
         Try 'f ist Streamwriter
             f = New StreamWriter(SaveFileDialog1.FileName)
         Catch Ex As Exception
-            ' StreamWriter without the append flag overwrites DDCGLog.txt, so the log only ever
-            ' holds the most recent error.
-            Dim eee As New StreamWriter(Application.StartupPath & "\DDCGLog.txt")
+            Dim eee As New StreamWriter(Application.StartupPath & "\DDCGLog.txt", True)
             eee.WriteLine(Now & ": " & Ex.ToString)
             eee.Close()
             Exit Sub
@@ -89,7 +87,7 @@ Partial Public Class Form1
             Try
                 If ListView3.Items.Item(i).SubItems.Item(10).Text = "" Then GoTo Kacke
             Catch Ex As Exception
-                Dim DDCsh As New StreamWriter(Application.StartupPath & "\DDCGLog.txt")
+                Dim DDCsh As New StreamWriter(Application.StartupPath & "\DDCGLog.txt", True)
                 DDCsh.WriteLine(Now & ": " & Ex.ToString)
                 DDCsh.Close()
                 ger = True
@@ -209,11 +207,12 @@ Kacke:
                             End If
                         Loop
                     Catch Ex As Exception
-                        Dim DDCsh As New StreamWriter(Application.StartupPath & "\DDCGLog.txt")
+                        Dim DDCsh As New StreamWriter(Application.StartupPath & "\DDCGLog.txt", True)
                         DDCsh.WriteLine(Now & ": " & Ex.ToString)
                         DDCsh.Close()
                     End Try
 ich:
+                    Y.Close()
                 End If
 
             Next
@@ -257,7 +256,7 @@ ich:
 
                     Loop
                 Catch Ex As Exception
-                    Dim DDCsh As New StreamWriter(Application.StartupPath & "\DDCGLog.txt")
+                    Dim DDCsh As New StreamWriter(Application.StartupPath & "\DDCGLog.txt", True)
                     DDCsh.WriteLine(Now & ": " & Ex.ToString)
                     DDCsh.Close()
                 End Try
@@ -327,7 +326,7 @@ ich:
                 Dim fs As New System.IO.StreamReader(Application.StartupPath & "\path.ini")
                 Dim datei As String
                 datei = fs.ReadLine
-
+                fs.Close()
 
                 Dim regKey2 As Microsoft.Win32.RegistryKey
 
@@ -395,11 +394,12 @@ drinn:
                             If ListBox2.Items.Item(i3).Contains(".csv") Then MsgBox("Bitte auswählen wohin die TransponderListe: " + ListBox2.Items(i3) + " gemappt werden soll !") : Form6.ShowDialog() : regKey4 = Registry.CurrentUser.OpenSubKey("Software\VelviBex\DVBCineConfig\TransponderLists\", True) : regKey4.SetValue(TPMapping, ListBox2.Items(i3)) : Found = True : GoTo ich2
                         Loop
                     Catch Ex As Exception
-                        Dim DDCsh As New StreamWriter(Application.StartupPath & "\DDCGLog.txt")
+                        Dim DDCsh As New StreamWriter(Application.StartupPath & "\DDCGLog.txt", True)
                         DDCsh.WriteLine(Now & ": " & Ex.ToString)
                         DDCsh.Close()
                     End Try
 ich2:
+                    X.Close()
                 Next
 
             End If

@@ -45,11 +45,14 @@ Partial Public Class Form1
             Dialog3.ShowDialog()
             ' Any result but OK leaves before any channel is touched.
             If Dialog3.DialogResult <> System.Windows.Forms.DialogResult.OK Then
+                Label17.Visible = False
+                ProgressBar1.Visible = False
                 Exit Sub
             Else
                 ' Fills Dialog2.ListView2 with the whole transponder list for a free choice.
                 ' Column 7 is moved to second place, so Dialog2 columns 2 to 7 hold transponder
                 ' columns 1 to 6.
+                Dialog2.ListView2.Items.Clear()
                 For Each item As ListViewItem In ListView4.Items
                     With Dialog2.ListView2.Items.Add(item.SubItems(0).Text)
                         .SubItems.Add(item.SubItems(7).Text)
@@ -63,6 +66,8 @@ Partial Public Class Form1
                 Next
             End If
             For n As Integer = 0 To ListView3.Items.Count - 1
+                ' The bound above is taken once; each removed channel shortens the list.
+                If n > ListView3.Items.Count - 1 Then Exit For
                 Dim p1, m1 As String
                 ' A channel counts as unchanged when its name, frequency, ONID, TSID and SID all
                 ' equal one transponder entry. Each failed test resets Blubb, so it stays True
@@ -71,7 +76,7 @@ Partial Public Class Form1
                     ' The frequency may differ by one unit: with 11494 in the list, a channel at
                     ' 11493 or 11495 still counts as unchanged. The comparison is by text, so the
                     ' channel frequency must read the way CStr writes a Double. Non-numeric text
-                    ' throws here, and the Catch then ends the whole check.
+                    ' throws here, and the Catch then ends the whole check with an error message.
                     m1 = CStr(CDbl(ListView4.Items(i).SubItems(2).Text) + 1)
                     p1 = CStr(CDbl(ListView4.Items(i).SubItems(2).Text) - 1)
                     'Sender als nicht geändert einrordnen
@@ -122,7 +127,8 @@ Partial Public Class Form1
                         End If
                     Next
                     ' Auto gap-closing is switched off during a takeover and switched back on
-                    ' after each successful one. Lückenschließen remembers that it was on.
+                    ' after each successful one and when the check ends. Lückenschließen
+                    ' remembers that it was on.
                     If LückenInVorsortierungAutomatischSchließenToolStripMenuItem.CheckState = CheckState.Checked Then
                         LückenInVorsortierungAutomatischSchließenToolStripMenuItem.CheckState = CheckState.Unchecked
                         Lückenschließen = True
@@ -137,7 +143,7 @@ Partial Public Class Form1
                     If Dialog2.DialogResult = System.Windows.Forms.DialogResult.OK And Dialog2.CheckBox1.Checked = False Then
                         ' OK without CheckBox1 takes the entry selected among the same-name
                         ' candidates. With nothing selected, SelectedItems(0) throws and the Catch
-                        ' ends the check.
+                        ' ends the check with an error message.
                         AnzahlSenderGeändert += 1
                         Dim ListviewText As String = ListView3.Items(n).SubItems(0).Text
                         Dim iTmp As Integer = 0
@@ -180,8 +186,10 @@ Partial Public Class Form1
                                 AnzahlSenderGeändert = AnzahlSenderGeändert - 1
                             End If
                         Next
-                        ' Blue marks a takeover. After the not-found message the row is left to
-                        ' the Ignore branch.
+                        ' Blue marks a takeover. After the not-found message, or with no available
+                        ' channel at all (the result is still OK), the row is left to the Ignore
+                        ' branch.
+                        If Dialog2.DialogResult = System.Windows.Forms.DialogResult.OK Then Dialog2.DialogResult = Windows.Forms.DialogResult.Ignore : AnzahlSenderGeändert -= 1
                         If Dialog2.DialogResult <> System.Windows.Forms.DialogResult.Ignore Then
                             Dialog2.DialogResult = Windows.Forms.DialogResult.None
                             ListView3.Items(n).ForeColor = System.Drawing.Color.DarkBlue
@@ -222,6 +230,7 @@ Partial Public Class Form1
                                 AnzahlSenderGeändert = AnzahlSenderGeändert - 1
                             End If
                         Next
+                        If Dialog2.DialogResult = System.Windows.Forms.DialogResult.OK Then Dialog2.DialogResult = Windows.Forms.DialogResult.Ignore : AnzahlSenderGeändert -= 1
                         If Dialog2.DialogResult <> System.Windows.Forms.DialogResult.Ignore Then
                             Dialog2.DialogResult = Windows.Forms.DialogResult.None
                             ListView3.Items(n).ForeColor = System.Drawing.Color.DarkBlue
@@ -253,14 +262,17 @@ Partial Public Class Form1
                 End If
                 ProgressBar1.Value = ProgressBar1.Value + 1
             Next
-        Catch
+        Catch ex As Exception
             Label17.Visible = False
             ProgressBar1.Visible = False
+            MsgBox("Datenabgleich wurde wegen eines Fehlers vorzeitig abgebrochen ! Es ist möglich das nicht alle Daten abgeglichen worden sind und sich noch fehlerhafte Sender in der Liste befinden !" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "Datenabgleich beendet...")
+            Exit Sub
+        Finally
+            If Lückenschließen = True Then LückenInVorsortierungAutomatischSchließenToolStripMenuItem.CheckState = CheckState.Checked
         End Try
         Label17.Visible = False
         ProgressBar1.Visible = False
-        ' Black marks channels of other providers, which were never shown in Dialog2, and channels
-        ' left after an exception.
+        ' Black marks channels of other providers, which were never shown in Dialog2.
         MsgBox("Überprüfung abgeschlossen !" & vbCrLf & vbCrLf & "Es wurden " & AnzahlSenderGeklaut & " Sender gefunden, welche nicht in der geladenen Transponderliste vorhanden sind." & vbCrLf & vbCrLf & AnzahlSenderGeändert & " wurden korriegiert" & vbCrLf & AnzahlSenderRemove & " wurden entfernt" & vbCrLf & AnzahlSenderNichtGeändert & " wurden nicht geändert" & vbCrLf & vbCrLf & "- Korrigierte Sender = Blau" & vbCrLf & "- Nicht geänderte Sender = Rot" & vbCrLf & "- Sender ohne geänderte Daten = Grün" & vbCrLf & "- Nicht untersuchte Sender = Schwarz", MsgBoxStyle.Information)
     End Sub
 

@@ -20,6 +20,7 @@ Public Class CheckTests
                 Answer(Picks(F.OpenFileDialog1, Datei))
                 F.VorsortierungLadenToolStripMenuItem.PerformClick()
                 Dim Kandidat As String = Nothing
+                Dim Meldung As String = Nothing
                 Answer(Sub(w)
                            CType(w, Dialog3).ListView1.Items(0).Selected = True
                            Click(CType(w, Dialog3).OK_Button)
@@ -32,13 +33,30 @@ Public Class CheckTests
                        End Sub,
                        Sub(w) Click(CType(w, Dialog2).Beibehalten_Button),
                        Sub(w) Click(CType(w, Dialog2).Entfernen_Button),
-                       Says(DialogResult.OK))
+                       Sub(w)
+                           Meldung = MessageText(w)
+                           w.DialogResult = DialogResult.OK
+                       End Sub)
                 F.SenderInVorsortierungMitTransponderlisteAufAktualisierungenPrüfenToolStripMenuItem.PerformClick()
+                Assert.StartsWith("Überprüfung abgeschlossen", Meldung)
                 Assert.Equal("ZDF HD", Kandidat)
                 Assert.Equal(Astra, TPLChoice)
                 Assert.Equal({"0001 Das Erste HD", "0002 ZDF HD", "0003 arte HD"}, Presort(F))
                 Assert.Equal({Color.DarkGreen, Color.DarkBlue, Color.DarkRed}, F.ListView3.Items.Cast(Of ListViewItem).Select(Function(i) i.ForeColor).ToArray())
                 Assert.Equal("11362", F.ListView3.Items(1).SubItems(4).Text)
+                Assert.Equal(0, Unanswered.Count)
+                ' OK with no entry chosen stops the check, and it is not reported as completed.
+                Answer(Sub(w)
+                           CType(w, Dialog3).ListView1.Items(0).Selected = True
+                           Click(CType(w, Dialog3).OK_Button)
+                       End Sub,
+                       Sub(w) Click(CType(w, Dialog2).Uebernehmen_Button),
+                       Sub(w)
+                           Meldung = MessageText(w)
+                           w.DialogResult = DialogResult.OK
+                       End Sub)
+                F.SenderInVorsortierungMitTransponderlisteAufAktualisierungenPrüfenToolStripMenuItem.PerformClick()
+                Assert.StartsWith("Datenabgleich wurde", Meldung)
                 Assert.Equal(0, Unanswered.Count)
             End Sub)
     End Sub
