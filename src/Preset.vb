@@ -59,7 +59,7 @@ Public Class Preset
             called += 1
             Datei.ReadLine()
 
-        Loop Until Datei.ReadLine Is Nothing
+        Loop Until Datei.Peek = -1
         Datei.Close()
         ToolStripProgressBar1.Minimum = 0
         ToolStripProgressBar1.Maximum = called
@@ -134,6 +134,7 @@ Lbl:
         Catch ex As Exception
             ' Do nicht
         End Try
+        StreamRead.Close()
 
 
         Form1.ListView3.ResumeLayout()

@@ -15,9 +15,8 @@ Public Class presetC
         ' than adding nothing.
         presetdat = New StreamReader(Application.StartupPath & "\presetgen\PresetSkyStarter.csv")
         Try
-            ' The loop has no exit test. At end of file ReadLine returns Nothing and Split throws,
-            ' and the empty Catch swallows that. A row with fewer than nine fields, or an empty
-            ' field 0 or 8, ends the import the same way and skips every later row.
+            ' The loop ends at end of file. A row with fewer than nine fields, or an empty field 0
+            ' or 8, throws; the Catch logs it, and every later row is skipped.
             Do While True
                 Dim nextZeile As String
                 Dim presetFeld() As String
@@ -25,6 +24,7 @@ Public Class presetC
                 Dim k As Integer
                 liste = liste + 1
                 nextZeile = presetdat.ReadLine()
+                If nextZeile Is Nothing Then Exit Do
                 ' Row 1 is the CSV header.
                 If liste = 1 Then
                     Continue Do
@@ -72,10 +72,14 @@ Public Class presetC
                 Next p
             Loop
         Catch ex As Exception
+            Dim DDCGlog As New IO.StreamWriter(Application.StartupPath & "\DDCGLog.txt", True)
+            DDCGlog.WriteLine(Now & ": " & ex.ToString)
+            DDCGlog.Close()
         End Try
-        ' Needs at least one selected item in Form1.ListView3. With none, Item(0) throws, and this
-        ' line is outside the Try.
-        Form1.ListView3.SelectedItems.Item(0).EnsureVisible()
+        presetdat.Close()
+        ' With no selected item in Form1.ListView3, for example when no station matched, there is
+        ' nothing to scroll to.
+        If Form1.ListView3.SelectedItems.Count > 0 Then Form1.ListView3.SelectedItems.Item(0).EnsureVisible()
     End Sub
 
     ''' <summary>
@@ -96,6 +100,7 @@ Public Class presetC
 
                 liste = liste + 1
                 nextZeile = presetdat.ReadLine()
+                If nextZeile Is Nothing Then Exit Do
                 If liste = 1 Then
                     Continue Do
                 End If
@@ -131,8 +136,12 @@ Public Class presetC
                 Next p
             Loop
         Catch ex As Exception
+            Dim DDCGlog As New IO.StreamWriter(Application.StartupPath & "\DDCGLog.txt", True)
+            DDCGlog.WriteLine(Now & ": " & ex.ToString)
+            DDCGlog.Close()
         End Try
-        Form1.ListView3.SelectedItems.Item(0).EnsureVisible()
+        presetdat.Close()
+        If Form1.ListView3.SelectedItems.Count > 0 Then Form1.ListView3.SelectedItems.Item(0).EnsureVisible()
 
     End Sub
 
@@ -153,6 +162,7 @@ Public Class presetC
 
                 liste = liste + 1
                 nextZeile = presetdat.ReadLine()
+                If nextZeile Is Nothing Then Exit Do
                 If liste = 1 Then
                     Continue Do
                 End If
@@ -188,8 +198,12 @@ Public Class presetC
                 Next p
             Loop
         Catch ex As Exception
+            Dim DDCGlog As New IO.StreamWriter(Application.StartupPath & "\DDCGLog.txt", True)
+            DDCGlog.WriteLine(Now & ": " & ex.ToString)
+            DDCGlog.Close()
         End Try
-        Form1.ListView3.SelectedItems.Item(0).EnsureVisible()
+        presetdat.Close()
+        If Form1.ListView3.SelectedItems.Count > 0 Then Form1.ListView3.SelectedItems.Item(0).EnsureVisible()
     End Sub
 
     ''' <summary>
@@ -209,6 +223,7 @@ Public Class presetC
 
                 liste = liste + 1
                 nextZeile = presetdat.ReadLine()
+                If nextZeile Is Nothing Then Exit Do
                 If liste = 1 Then
                     Continue Do
                 End If
@@ -244,7 +259,11 @@ Public Class presetC
                 Next p
             Loop
         Catch ex As Exception
+            Dim DDCGlog As New IO.StreamWriter(Application.StartupPath & "\DDCGLog.txt", True)
+            DDCGlog.WriteLine(Now & ": " & ex.ToString)
+            DDCGlog.Close()
         End Try
-        Form1.ListView3.SelectedItems.Item(0).EnsureVisible()
+        presetdat.Close()
+        If Form1.ListView3.SelectedItems.Count > 0 Then Form1.ListView3.SelectedItems.Item(0).EnsureVisible()
     End Sub
 End Class

@@ -33,6 +33,12 @@ Public Class PresortTests
                 Assert.Equal({"0001 ZDF HD", "0002 Das Erste HD", "0003 arte HD"}, Presort(F))
                 Key(F.ListView3, Keys.F12)
                 Assert.Equal({"0001 Das Erste HD", "0002 ZDF HD", "0003 arte HD"}, Presort(F))
+                Add(F, "VOX", "ATV")
+                F.ListView3.Items(3).Text = ""
+                F.ListView3.SelectedItems.Clear()
+                F.ListView3.Items(2).Selected = True
+                Key(F.ListView3, Keys.F11)
+                Assert.Equal({"0001 Das Erste HD", "0002 arte HD", "0003 ZDF HD", "0005 ATV", " VOX"}, Presort(F))
             End Sub)
     End Sub
 
