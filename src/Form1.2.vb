@@ -489,7 +489,7 @@ Partial Public Class Form1
 
                     If CheckBox4.Checked = False Then
 
-                        .Items(i).Font = New Drawing.Font(.Font, FontStyle.Regular)
+                        .Items(i).Font = .Font
 
                     End If
 
