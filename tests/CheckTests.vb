@@ -21,10 +21,15 @@ Public Class CheckTests
                 F.VorsortierungLadenToolStripMenuItem.PerformClick()
                 Dim Kandidat As String = Nothing
                 Dim Meldung As String = Nothing
-                Answer(Sub(w)
-                           CType(w, Dialog3).ListView1.Items(0).Selected = True
-                           Click(CType(w, Dialog3).OK_Button)
-                       End Sub,
+                Dim ErsterAnbieter As Action(Of Form) = Sub(w)
+                                                            CType(w, Dialog3).ListView1.Items(0).Selected = True
+                                                            Click(CType(w, Dialog3).OK_Button)
+                                                        End Sub
+                Dim Melden As Action(Of Form) = Sub(w)
+                                                    Meldung = MessageText(w)
+                                                    w.DialogResult = DialogResult.OK
+                                                End Sub
+                Answer(ErsterAnbieter,
                        Sub(w)
                            Dim D = CType(w, Dialog2)
                            Kandidat = D.Label2.Text
@@ -33,10 +38,7 @@ Public Class CheckTests
                        End Sub,
                        Sub(w) Click(CType(w, Dialog2).Beibehalten_Button),
                        Sub(w) Click(CType(w, Dialog2).Entfernen_Button),
-                       Sub(w)
-                           Meldung = MessageText(w)
-                           w.DialogResult = DialogResult.OK
-                       End Sub)
+                       Melden)
                 F.SenderInVorsortierungMitTransponderlisteAufAktualisierungenPrüfenToolStripMenuItem.PerformClick()
                 Assert.StartsWith("Überprüfung abgeschlossen", Meldung)
                 Assert.Equal("ZDF HD", Kandidat)
@@ -46,15 +48,7 @@ Public Class CheckTests
                 Assert.Equal("11362", F.ListView3.Items(1).SubItems(4).Text)
                 Assert.Equal(0, Unanswered.Count)
                 ' OK with no entry chosen stops the check, and it is not reported as completed.
-                Answer(Sub(w)
-                           CType(w, Dialog3).ListView1.Items(0).Selected = True
-                           Click(CType(w, Dialog3).OK_Button)
-                       End Sub,
-                       Sub(w) Click(CType(w, Dialog2).Uebernehmen_Button),
-                       Sub(w)
-                           Meldung = MessageText(w)
-                           w.DialogResult = DialogResult.OK
-                       End Sub)
+                Answer(ErsterAnbieter, Sub(w) Click(CType(w, Dialog2).Uebernehmen_Button), Melden)
                 F.SenderInVorsortierungMitTransponderlisteAufAktualisierungenPrüfenToolStripMenuItem.PerformClick()
                 Assert.StartsWith("Datenabgleich wurde", Meldung)
                 Assert.Equal(0, Unanswered.Count)
