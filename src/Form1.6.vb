@@ -140,6 +140,7 @@ Partial Public Class Form1
                 If Splits(0) <> "NAME" And x = 0 Then
                     MsgBox("Die ausgewählte Datei hat ein Inkompatibeles Dateiformat !", MsgBoxStyle.Critical)
                     ListView1.Enabled = True
+                    DatenHandle.Close()
                     Exit Sub
                 End If
                 If x <> 0 Then
