@@ -51,7 +51,7 @@ Public Class Preset
         Dim counter As Integer = 0
         Dim called As Integer = 0
         Dim strArray() As String
-        ' This first pass only sets the progress range; the file is then opened again at 632. A
+        ' This first pass only sets the progress range; the file is then opened again below. A
         ' missing file throws here, outside any Try.
         Dim Datei As StreamReader = New StreamReader(Application.StartupPath + "\presetgen\" + Dateiname)
         Do
@@ -83,7 +83,7 @@ Public Class Preset
                     u += 1
 
                     ' Drops the first and last character of field 0, e.g. "Das Erste" with its
-                    ' quotes becomes Das Erste. This must happen before the comparison at 670.
+                    ' quotes becomes Das Erste. This must happen before the comparison below.
                     strArray(0) = strArray(0).Remove(0, 1)
                     AnzahlChar = strArray(0).Length
                     AnzahlChar -= 1
