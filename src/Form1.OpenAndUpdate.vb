@@ -167,7 +167,7 @@ Partial Public Class Form1
                         .SubItems.Add(Splits(3))
                         .SubItems.Add(Splits(7))
                         Try
-                            If Not Splits(9).EndsWith(Chr(34)) Then
+                            If Not Splits(9).EndsWith(ControlChars.Quote) Then
                                 Splits(9) = Splits(9) & "," & Splits(10)
                                 Array.Copy(Splits, 11, Splits, 10, Splits.Length - 11)
                             End If

@@ -467,7 +467,7 @@ Partial Public Class Form1
                 Dim ListviewEintrag As ListViewItem
 
                 ListviewEintrag = ListView3.Items.Add(DEintrag)
-                Zeilen(1) = Zeilen(1).Replace(Chr(34), "")
+                Zeilen(1) = Zeilen(1).Replace(ControlChars.Quote, "")
                 ListviewEintrag.SubItems.Add(Zeilen(1))
                 ListviewEintrag.SubItems.Add("")
                 ListviewEintrag.SubItems.Add(Zeilen(8))

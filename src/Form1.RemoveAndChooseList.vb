@@ -235,7 +235,7 @@ Partial Public Class Form1
                     End If
 
 
-                    ListView3.Items(index3 - 0).SubItems(0).Text = KABELID3
+                    ListView3.Items(index3).SubItems(0).Text = KABELID3
                     ListView3.Select()
                     ListView3.Sorting = SortOrder.None
                     ListView3.Sorting = SortOrder.Ascending

@@ -281,7 +281,7 @@ ich:
                     ' 10 when the quoted name holds a comma.
                     If VerschlüsselteKanäleAlsUnverschlüsselteImWMCAnzeigenToolStripMenuItem.Checked Then
                         Dim Felder() As String = Zeile.Split(",")
-                        If Felder(1).EndsWith(Chr(34)) Then Felder(9) = "0" Else Felder(10) = "0"
+                        If Felder(1).EndsWith(ControlChars.Quote) Then Felder(9) = "0" Else Felder(10) = "0"
                         Zeile = String.Join(",", Felder)
                     End If
                     BakWriter.WriteLine(Zeile, System.Text.Encoding.UTF8)
@@ -474,8 +474,7 @@ ich2:
     Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
         Dim ML As MsgBoxResult = MsgBox("Durch das neu Ordnen der Kanäle, wird die vorhandene Sortierung durch eine neue fortlaufenden Durchnummerierung überschrieben, beginnend ab dem ersten Eintrag ! " & ControlChars.Cr & ControlChars.Cr & "Möchten Sie wirklich fortfahren ?", MsgBoxStyle.YesNo)
-        ' 6 is the value of MsgBoxResult.Yes.
-        If ML = 6 Then
+        If ML = MsgBoxResult.Yes Then
 
             Dim LF As String
             Dim i4 As Integer

@@ -19,7 +19,7 @@ Partial Public Class Form1
 
         Try
 
-            While -1
+            While True
 
                 zeile = reader.readline()
 
@@ -585,9 +585,9 @@ Partial Public Class Form1
 
                     ' Während einlesen des selektierten Programmes auf Programm achten
 
-                    Teil = UL.Split(Chr(44))
+                    Teil = UL.Split(","c)
 
-                    If Teil(1).EndsWith(Chr(34)) = False Then
+                    If Teil(1).EndsWith(ControlChars.Quote) = False Then
 
                         Teil(1) = Teil(1) & Teil(2)
                         Teil(2) = Teil(3)
@@ -656,19 +656,19 @@ Partial Public Class Form1
                         LText = CStr(RefID)
                         LLengh = LText.Length
 
-                        If LLengh = 4 - 3 Then
+                        If LLengh = 1 Then
 
                             LText = LText.Insert(0, "000")
 
                         End If
 
-                        If LLengh = 4 - 2 Then
+                        If LLengh = 2 Then
 
                             LText = LText.Insert(0, "00")
 
                         End If
 
-                        If LLengh = 4 - 1 Then
+                        If LLengh = 3 Then
 
                             LText = LText.Insert(0, "0")
 

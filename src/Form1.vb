@@ -111,7 +111,7 @@ Partial Public Class Form1
                 ' A quoted name containing one comma is split into two pieces. This joins pieces 1
                 ' and 2 without the comma and shifts fields 3..12 down one. Example: "ARD, Das
                 ' Erste" becomes "ARD Das Erste" once the quotes are stripped below.
-                If Not myline(1).EndsWith(Chr(34)) Then
+                If Not myline(1).EndsWith(ControlChars.Quote) Then
                     myline(1) = myline(1) & myline(2)
                     myline(2) = myline(3)
                     myline(3) = myline(4)
@@ -134,7 +134,7 @@ Partial Public Class Form1
                 myline(1) = myline(1).Remove(length)
 
 
-                If myline(11).Contains(Chr(34)) Then
+                If myline(11).Contains(ControlChars.Quote) Then
                     myline(11) = myline(11).Remove(0, 1)
                     length = myline(11).Length
                     length -= 1

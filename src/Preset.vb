@@ -325,7 +325,7 @@ Lbl:
         End With
         Dim StreamRead As StreamReader = New StreamReader(Application.StartupPath + "\presetgen\" + Filename)
         Try
-            Do While (1)
+            Do
 
                 counter += 1
                 currentline = StreamRead.ReadLine
