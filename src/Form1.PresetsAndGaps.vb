@@ -113,7 +113,7 @@ Partial Public Class Form1
 
         ProviderOverComment = CStr(ComboBox3.SelectedItem)
 
-        If ComboBox3.SelectedItem = "<<< Kein Programmanbieter Filter >>>" = True Then
+        If ComboBox3.SelectedItem = "<<< Kein Programmanbieter Filter >>>" Then
 
             ProviderOverComment = ""
 
@@ -229,7 +229,7 @@ Partial Public Class Form1
         Dim Length As Integer
 
         Try
-            If ListView3.Items(0).SubItems(0).Text <> "0001" = True Then
+            If ListView3.Items(0).SubItems(0).Text <> "0001" Then
                 ListView3.Items(0).SubItems(0).Text = "0001"
 
             End If
@@ -255,7 +255,7 @@ Partial Public Class Form1
                 NreA = NreB
 
 
-                Do Until NreA = ListView3.Items(i + 1).SubItems(0).Text = True
+                Do Until NreA = ListView3.Items(i + 1).SubItems(0).Text
 
                     If NreA = ListView3.Items(i + 1).SubItems(0).Text Then Exit Do
                     If NreA > ListView3.Items(i + 1).SubItems(0).Text Then Exit Do
@@ -300,7 +300,7 @@ Partial Public Class Form1
 
     Private Sub Button13_Click(sender As Object, e As EventArgs) Handles Button13.Click
 
-        If OpenFileDialog2.FileName = vbNullString = True Then
+        If OpenFileDialog2.FileName = vbNullString Then
             MsgBox("Es wurde keine Liste geladen !" & vbCrLf & _
                   "Bitte laden Sie eine Transponderliste über das Menü " & """" & "Datei -> Transponderliste laden..." & """" & " und wiederholen Sie den Vorgang.", MsgBoxStyle.Critical)
 
@@ -409,7 +409,7 @@ Partial Public Class Form1
 
         ListView1.Items.Clear()
 
-        If Label15.Text = "True" = True Then
+        If Label15.Text = "True" Then
 
             Quelle = FremdListe
 
@@ -448,8 +448,8 @@ Partial Public Class Form1
                 Anzahl = Anzahl - 1
                 Zeilen(1) = Zeilen(1).Remove(Anzahl)
 
-                If Zeilen(8) = "1" = True Then Zeilen(8) = "Ja"
-                If Zeilen(8) = "0" = True Then Zeilen(8) = "Nein"
+                If Zeilen(8) = "1" Then Zeilen(8) = "Ja"
+                If Zeilen(8) = "0" Then Zeilen(8) = "Nein"
 
                 C = C + 1
 
@@ -460,9 +460,9 @@ Partial Public Class Form1
                 Zaehler = DEintrag.Length
 
 
-                If Zaehler = 1 = True Then DEintrag = "000" & DEintrag
-                If Zaehler = 2 = True Then DEintrag = "00" & DEintrag
-                If Zaehler = 3 = True Then DEintrag = "0" & DEintrag
+                If Zaehler = 1 Then DEintrag = "000" & DEintrag
+                If Zaehler = 2 Then DEintrag = "00" & DEintrag
+                If Zaehler = 3 Then DEintrag = "0" & DEintrag
 
                 Dim ListviewEintrag As ListViewItem
 
