@@ -156,7 +156,7 @@ Partial Public Class Form1
                             iTmp = iTmp + 1
                             If item.SubItems(0).Text = Dialog2.ListView1.SelectedItems(0).SubItems(0).Text And item.SubItems(1).Text = Dialog2.ListView1.SelectedItems(0).SubItems(2).Text And item.SubItems(2).Text = Dialog2.ListView1.SelectedItems(0).SubItems(3).Text And item.SubItems(3).Text = Dialog2.ListView1.SelectedItems(0).SubItems(4).Text And item.SubItems(4).Text = Dialog2.ListView1.SelectedItems(0).SubItems(5).Text And item.SubItems(5).Text = Dialog2.ListView1.SelectedItems(0).SubItems(6).Text Then
                                 item.Selected = True
-                                Hinzufuegen("False", CStr(True))
+                                Hinzufuegen("False", "True")
                                 ' Overwrites the row with the Proof values. Column 0 keeps its
                                 ' previous text, so the channel stays in its slot.
                                 With ListView3.Items(n)
@@ -206,7 +206,7 @@ Partial Public Class Form1
                             iTmp = iTmp + 1
                             If item.SubItems(0).Text = Dialog2.ListView2.SelectedItems(0).SubItems(0).Text And item.SubItems(1).Text = Dialog2.ListView2.SelectedItems(0).SubItems(2).Text And item.SubItems(2).Text = Dialog2.ListView2.SelectedItems(0).SubItems(3).Text And item.SubItems(3).Text = Dialog2.ListView2.SelectedItems(0).SubItems(4).Text And item.SubItems(4).Text = Dialog2.ListView2.SelectedItems(0).SubItems(5).Text And item.SubItems(5).Text = Dialog2.ListView2.SelectedItems(0).SubItems(6).Text Then
                                 item.Selected = True
-                                Hinzufuegen("False", CStr(True))
+                                Hinzufuegen("False", "True")
                                 With ListView3.Items(n)
                                     .SubItems(0).Text = ListviewText
                                     .SubItems(1).Text = ProofKanal

@@ -322,7 +322,7 @@ Partial Public Class Form1
             If EventIndex1 <> -1 Then
 
                 If ListView3.Items(EventIndex1).Text = ListView3.SelectedItems(0).Text Then
-                    Dim item1 As ListViewItem = CType(ListView3.SelectedItems(0), ListViewItem)
+                    Dim item1 As ListViewItem = ListView3.SelectedItems(0)
 
                     ListView3.SelectedItems(0).Remove()
                     ListView3.Items.Insert(EventIndex1, item1)
@@ -549,7 +549,7 @@ Partial Public Class Form1
             ' number, so it ends last among equal numbers.
             If ListView3.Items(EventIndex2).Text = ListView3.SelectedItems(0).Text Then
                 i = i + 1
-                Dim item1 As ListViewItem = CType(ListView3.SelectedItems(0), ListViewItem)
+                Dim item1 As ListViewItem = ListView3.SelectedItems(0)
                 ListView3.SelectedItems(0).Remove()
                 ListView3.Items.Insert(EventIndex2, item1)
                 If DEintrag6 = Nothing Then
@@ -580,7 +580,7 @@ Partial Public Class Form1
 
         Loop
         If ziment2 = 1 Then
-            Dim item6 As ListViewItem = CType(ListView3.SelectedItems(0), ListViewItem)
+            Dim item6 As ListViewItem = ListView3.SelectedItems(0)
             ListView3.SelectedItems(0).Remove()
             ListView3.Items.Insert(EventIndex1, item6)
         End If
@@ -806,7 +806,7 @@ Partial Public Class Form1
                     DEintrag = DEintrag - 1
                     Dim DEintragzi As String
                     DEintragzi = ListView3.SelectedItems(0).Text
-                    Dim item As ListViewItem = CType(ListView3.SelectedItems(0), ListViewItem)
+                    Dim item As ListViewItem = ListView3.SelectedItems(0)
 
                     ListView3.SelectedItems(0).Remove()
 
@@ -862,7 +862,7 @@ Partial Public Class Form1
                     If DEintrag2 = DEintrag4 And DEintrag1 = DEintrag3 And DEintrag < DEintrag2 And DEintrag > DEintrag1 Then
                         Dim DEintragzi As String
                         DEintragzi = ListView3.SelectedItems(0).Text
-                        Dim item As ListViewItem = CType(ListView3.SelectedItems(0), ListViewItem)
+                        Dim item As ListViewItem = ListView3.SelectedItems(0)
 
                         DEintrag = DEintrag - 1
 

@@ -419,7 +419,7 @@ Partial Public Class Form1
     Private Function DownloadItem(ByVal sURL As String, ByVal strFile As String, ByVal strFolder As String) As Boolean
         Dim bin As IO.BinaryReader
         Dim output As IO.FileStream
-        Dim sBuffer As Byte() = New [Byte](1024) {}
+        Dim sBuffer As Byte() = New Byte(1024) {}
         Try
             Dim request As System.Net.HttpWebRequest = DirectCast(System.Net.WebRequest.Create(sURL), System.Net.HttpWebRequest)
             Dim response As System.Net.HttpWebResponse = DirectCast(request.GetResponse(), System.Net.HttpWebResponse)

@@ -335,7 +335,7 @@ ich:
                 ' Splitting on NullChar gives an array. RegistryKey.SetValue then stores "Preset"
                 ' as REG_MULTI_SZ rather than REG_SZ.
                 Dim text As String = SaveFileDialog1.FileName
-                Dim split() As [String]
+                Dim split() As String
                 split = text.Split(ControlChars.NullChar)
 
                 regKey2.SetValue("Preset", split)
@@ -518,12 +518,12 @@ ich2:
         If ListView3.Items.Count = 0 Then Button2.Enabled = False : Button3.Enabled = False : Button5.Enabled = False : Button12.Enabled = False Else Button2.Enabled = True : Button3.Enabled = True : Button5.Enabled = True : Button12.Enabled = True
 
         Me.SetStyle(ControlStyles.OptimizedDoubleBuffer, True)
-        ToolStripStatusLabel2.Text = "Sender in Vorsortierung: " & CStr(ListView3.Items.Count)
+        ToolStripStatusLabel2.Text = "Sender in Vorsortierung: " & ListView3.Items.Count
 
 
-        ToolStripStatusLabel4.Text = "     Free to Air: " & CStr(FTACounter)
-        ToolStripStatusLabel5.Text = "     Radio: " & CStr(RadioCounter)
-        ToolStripStatusLabel6.Text = "     Verschlüsselt : " & CStr(CryptedCounter)
+        ToolStripStatusLabel4.Text = "     Free to Air: " & FTACounter
+        ToolStripStatusLabel5.Text = "     Radio: " & RadioCounter
+        ToolStripStatusLabel6.Text = "     Verschlüsselt : " & CryptedCounter
 
     End Sub
 

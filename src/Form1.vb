@@ -60,7 +60,7 @@ Partial Public Class Form1
 
         Dim Reader As StreamReader
         Try
-            Dim SR As [String] = File.ReadAllText(TransponderListeLaden)
+            Dim SR As String = File.ReadAllText(TransponderListeLaden)
             ' A String put in a Char array keeps only its first character, so this splits on
             ' carriage return. The count only sizes the progress bar.
             Dim Trennen As Char() = {ControlChars.NewLine}
