@@ -374,13 +374,13 @@ Partial Public Class Form1
         ' Textbox gelöscht, also auch Anzeige davon löschen
 
         Dim searchname As String
-        Dim searchpnr As String
+        Dim searchradio As String
         Dim searchfrequenz As String
-        Dim searchsymbolrate As String
-        Dim searchpolaritaet As String
-        Dim searchtyp As String
-        Dim searchverschluesselt As String
+        Dim searchONID As String
         Dim searchTSID As String
+        Dim searchSID As String
+        Dim searchverschluesselt As String
+        Dim searchprovider As String
         Dim i As Integer
 
         If TextBox1.Text = "" Then
@@ -415,35 +415,35 @@ Partial Public Class Form1
             ' Suche nach Programm, nutze LowCase !
 
             Dim zaehler As Integer
-            Dim teilergebnis As String
-            Dim ergebnis As String
+            Dim nameklein As String
+            Dim suchbegriff As String
 
             For zaehler = 0 To ListView1.Items.Count - 1
 
                 searchname = ListView1.Items(zaehler).Text
-                searchpnr = ListView1.Items(zaehler).SubItems(1).Text
+                searchradio = ListView1.Items(zaehler).SubItems(1).Text
                 searchfrequenz = ListView1.Items(zaehler).SubItems(2).Text
-                searchsymbolrate = ListView1.Items(zaehler).SubItems(3).Text
-                searchpolaritaet = ListView1.Items(zaehler).SubItems(4).Text
-                searchtyp = ListView1.Items(zaehler).SubItems(5).Text
+                searchONID = ListView1.Items(zaehler).SubItems(3).Text
+                searchTSID = ListView1.Items(zaehler).SubItems(4).Text
+                searchSID = ListView1.Items(zaehler).SubItems(5).Text
                 searchverschluesselt = ListView1.Items(zaehler).SubItems(6).Text
-                searchTSID = ListView1.Items(zaehler).SubItems(7).Text
+                searchprovider = ListView1.Items(zaehler).SubItems(7).Text
 
-                teilergebnis = searchname.ToLower
-                ergebnis = TextBox1.Text.ToLower
+                nameklein = searchname.ToLower
+                suchbegriff = TextBox1.Text.ToLower
 
-                If teilergebnis.Contains(ergebnis) Then
+                If nameklein.Contains(suchbegriff) Then
 
                     treffer = treffer + 1
 
                     ListView2.Items.Add(searchname)
-                    ListView2.Items(treffer).SubItems.Add(searchpnr)
+                    ListView2.Items(treffer).SubItems.Add(searchradio)
                     ListView2.Items(treffer).SubItems.Add(searchfrequenz)
-                    ListView2.Items(treffer).SubItems.Add(searchsymbolrate)
-                    ListView2.Items(treffer).SubItems.Add(searchpolaritaet)
-                    ListView2.Items(treffer).SubItems.Add(searchtyp)
-                    ListView2.Items(treffer).SubItems.Add(searchverschluesselt)
+                    ListView2.Items(treffer).SubItems.Add(searchONID)
                     ListView2.Items(treffer).SubItems.Add(searchTSID)
+                    ListView2.Items(treffer).SubItems.Add(searchSID)
+                    ListView2.Items(treffer).SubItems.Add(searchverschluesselt)
+                    ListView2.Items(treffer).SubItems.Add(searchprovider)
 
                 End If
 
@@ -507,26 +507,26 @@ Partial Public Class Form1
 
         ' LW Kanäle hinzufügen
 
-        Dim rastzaehler As Integer
-        Dim idList As Integer
-        Dim pnrIDName As String
+        Dim zeilenzaehler As Integer
+        Dim listennummer As Integer
+        Dim frequenz As String
         Dim i As Integer
-        Dim packselect As Integer
+        Dim auswahlindex As Integer
         Dim programname As String
-        Dim treffer2 As Integer
+        Dim letzterindex As Integer
         Dim reader As New StreamReader(TransponderListeLaden, Encoding.UTF8)
-        Dim UL As String
+        Dim Zeile As String
         Dim Teil() As String
         Dim RefID As Object
-        Dim FLengh As Integer
+        Dim NameLaenge As Integer
         Dim teilzaehler As Integer
-        Dim Player As String
-        Dim Anzahl As String
-        Dim ersatzstring As String
-        Dim packtyp As String
-        Dim packverschluesselt As String
-        Dim LText As String
-        Dim LLengh As Integer
+        Dim Quelle As String
+        Dim Radio As String
+        Dim onid As String
+        Dim tsid As String
+        Dim sid As String
+        Dim Nummer As String
+        Dim NummerLaenge As Integer
         Dim pos As Integer
 
 
@@ -543,21 +543,21 @@ Partial Public Class Form1
 
             Try
 
-                packselect = ListView2.SelectedItems(teilzaehler).Index
-                programname = ListView2.Items(packselect).SubItems(0).Text
-                Anzahl = ListView2.Items(packselect).SubItems(1).Text
-                pnrIDName = ListView2.Items(packselect).SubItems(2).Text
-                ersatzstring = ListView2.Items(packselect).SubItems(3).Text
-                packtyp = ListView2.Items(packselect).SubItems(4).Text
-                packverschluesselt = ListView2.Items(packselect).SubItems(5).Text
+                auswahlindex = ListView2.SelectedItems(teilzaehler).Index
+                programname = ListView2.Items(auswahlindex).SubItems(0).Text
+                Radio = ListView2.Items(auswahlindex).SubItems(1).Text
+                frequenz = ListView2.Items(auswahlindex).SubItems(2).Text
+                onid = ListView2.Items(auswahlindex).SubItems(3).Text
+                tsid = ListView2.Items(auswahlindex).SubItems(4).Text
+                sid = ListView2.Items(auswahlindex).SubItems(5).Text
 
                 If Label15.Text = "True" Then
 
-                    Player = FremdListe
+                    Quelle = FremdListe
 
                 Else
 
-                    Player = ComboBox1.Text
+                    Quelle = ComboBox1.Text
 
                 End If
 
@@ -575,17 +575,17 @@ Partial Public Class Form1
 
             Try
 
-                rastzaehler = -1
+                zeilenzaehler = -1
 
                 Do
 
-                    rastzaehler = rastzaehler + 1
+                    zeilenzaehler = zeilenzaehler + 1
 
-                    UL = reader.ReadLine
+                    Zeile = reader.ReadLine
 
                     ' Während einlesen des selektierten Programmes auf Programm achten
 
-                    Teil = UL.Split(","c)
+                    Teil = Zeile.Split(","c)
 
                     If Teil(1).EndsWith(ControlChars.Quote) = False Then
 
@@ -602,11 +602,11 @@ Partial Public Class Form1
                     End If
 
                     Teil(1) = Teil(1).Remove(0, 1)
-                    FLengh = Teil(1).Length
-                    FLengh = FLengh - 1
-                    Teil(1) = Teil(1).Remove(FLengh)
+                    NameLaenge = Teil(1).Length
+                    NameLaenge = NameLaenge - 1
+                    Teil(1) = Teil(1).Remove(NameLaenge)
 
-                    If Teil(1) = programname And Teil(2) = pnrIDName And Teil(5) = ersatzstring And Teil(6) = packtyp And Teil(7) = packverschluesselt Then
+                    If Teil(1) = programname And Teil(2) = frequenz And Teil(5) = onid And Teil(6) = tsid And Teil(7) = sid Then
 
                         RefID = RefID + 1
 
@@ -616,9 +616,9 @@ Partial Public Class Form1
 
                         For i = 0 To ListView3.Items.Count - 1
 
-                            idList = CInt(ListView3.Items(i).SubItems(0).Text)
+                            listennummer = CInt(ListView3.Items(i).SubItems(0).Text)
 
-                            If RefID = idList Then
+                            If RefID = listennummer Then
 
                                 RefID = RefID + 1
                                 pos = i
@@ -631,10 +631,10 @@ Partial Public Class Form1
                         If RadioButton1.Checked = True Then
 
                             ListView3.MultiSelect = False
-                            treffer2 = ListView3.Items.Count - 1
-                            RefID = ListView3.Items(treffer2).SubItems(0).Text
+                            letzterindex = ListView3.Items.Count - 1
+                            RefID = ListView3.Items(letzterindex).SubItems(0).Text
                             RefID += 1
-                            pos = treffer2
+                            pos = letzterindex
 
                         End If
 
@@ -653,28 +653,28 @@ Partial Public Class Form1
 
                         End If
 
-                        LText = CStr(RefID)
-                        LLengh = LText.Length
+                        Nummer = CStr(RefID)
+                        NummerLaenge = Nummer.Length
 
-                        If LLengh = 1 Then
+                        If NummerLaenge = 1 Then
 
-                            LText = LText.Insert(0, "000")
-
-                        End If
-
-                        If LLengh = 2 Then
-
-                            LText = LText.Insert(0, "00")
+                            Nummer = Nummer.Insert(0, "000")
 
                         End If
 
-                        If LLengh = 3 Then
+                        If NummerLaenge = 2 Then
 
-                            LText = LText.Insert(0, "0")
+                            Nummer = Nummer.Insert(0, "00")
 
                         End If
 
-                        With ListView3.Items.Add(LText)
+                        If NummerLaenge = 3 Then
+
+                            Nummer = Nummer.Insert(0, "0")
+
+                        End If
+
+                        With ListView3.Items.Add(Nummer)
 
                             If Teil(8) = "0" Then
 
@@ -697,8 +697,8 @@ Partial Public Class Form1
                             .SubItems.Add(Teil(7))
                             .SubItems.Add("")
 
-                            .SubItems.Add(Player)
-                            .SubItems.Add(UL)
+                            .SubItems.Add(Quelle)
+                            .SubItems.Add(Zeile)
 
                         End With
 
@@ -706,7 +706,7 @@ Partial Public Class Form1
 
                     End If
 
-                Loop While UL IsNot Nothing
+                Loop While Zeile IsNot Nothing
 
             Catch ex As Exception
 

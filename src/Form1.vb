@@ -32,20 +32,20 @@ Partial Public Class Form1
     Private Sub LoadTP()
         'Load Transponderlist in FileDialog
         Try
-            Dim TPWahl As String
+            Dim Kopfzeile As String
 
             Dim MyReader6 As New StreamReader(TransponderListeLaden)
 
             ' An empty file gives Nothing here; it is read as an empty first line.
-            TPWahl = MyReader6.ReadLine
-            If TPWahl Is Nothing Then TPWahl = ""
-            If TPWahl.StartsWith("Root") Then
+            Kopfzeile = MyReader6.ReadLine
+            If Kopfzeile Is Nothing Then Kopfzeile = ""
+            If Kopfzeile.StartsWith("Root") Then
                 ' The reader is closed before the converter gets the same path, so this handle
                 ' does not hold the file open.
                 MyReader6.Close()
                 DVBViewerCSVConvert(TransponderListeLaden)
             End If
-            If TPWahl.StartsWith("[Channel") Then
+            If Kopfzeile.StartsWith("[Channel") Then
                 MyReader6.Close()
                 DVBViewerINIConvert(TransponderListeLaden)
             End If
@@ -60,11 +60,11 @@ Partial Public Class Form1
 
         Dim Reader As StreamReader
         Try
-            Dim SR As String = File.ReadAllText(TransponderListeLaden)
+            Dim Inhalt As String = File.ReadAllText(TransponderListeLaden)
             ' A String put in a Char array keeps only its first character, so this splits on
             ' carriage return. The count only sizes the progress bar.
             Dim Trennen As Char() = {ControlChars.NewLine}
-            Dim Lines As String() = SR.Split(Trennen)
+            Dim Lines As String() = Inhalt.Split(Trennen)
             ZeilenCounter = Lines.Count
 
             ToolStripProgressBar2.Maximum = ZeilenCounter
@@ -250,10 +250,10 @@ Partial Public Class Form1
 jump:
                 ToolStripProgressBar2.PerformStep()
             Loop Until s Is Nothing
-        Catch ex8 As Exception
+        Catch ex As Exception
             ' Execution continues to the presort pass with whatever rows were loaded.
             Dim MyWriter6 As StreamWriter = New StreamWriter(Application.StartupPath & "\DDCGLog.txt", True)
-            MyWriter6.WriteLine(Now & ": " & ex8.ToString)
+            MyWriter6.WriteLine(Now & ": " & ex.ToString)
             MyWriter6.Close()
             Reader.Close()
             ListView1.ResumeLayout()
@@ -263,42 +263,42 @@ jump:
         Reader.Close()
         ToolStripProgressBar2.Value = 0
 
-        Dim KanalvorlageRow As String
-        Dim KanalvorlageSat As String
+        Dim KanalvorlageQuelle As String
+        Dim KanalvorlageName As String
         Dim KanalvorlageFrequenz As String
-        Dim KanalvorlagePolarity As String
-        Dim KanalvorlageNummerName As String
-        Dim KanalvorlageSidAufnahme As String
-        Dim KanalvorlageVideoPid As String
+        Dim KanalvorlageRadio As String
+        Dim KanalvorlageTSID As String
+        Dim KanalvorlageONID As String
+        Dim KanalvorlageSID As String
         ' ListView3 items need at least 10 subitems. Index 9 is read for every entry.
         For b = 0 To ListView3.Items.Count - 1
-            KanalvorlageSat = ListView3.Items.Item(b).SubItems(1).Text
-            KanalvorlagePolarity = ListView3.Items.Item(b).SubItems(3).Text
+            KanalvorlageName = ListView3.Items.Item(b).SubItems(1).Text
+            KanalvorlageRadio = ListView3.Items.Item(b).SubItems(3).Text
             KanalvorlageFrequenz = ListView3.Items.Item(b).SubItems(4).Text
-            KanalvorlageSidAufnahme = ListView3.Items.Item(b).SubItems(5).Text
-            KanalvorlageNummerName = ListView3.Items.Item(b).SubItems(6).Text
-            KanalvorlageVideoPid = ListView3.Items.Item(b).SubItems(7).Text
-            KanalvorlageRow = ListView3.Items.Item(b).SubItems(9).Text
+            KanalvorlageONID = ListView3.Items.Item(b).SubItems(5).Text
+            KanalvorlageTSID = ListView3.Items.Item(b).SubItems(6).Text
+            KanalvorlageSID = ListView3.Items.Item(b).SubItems(7).Text
+            KanalvorlageQuelle = ListView3.Items.Item(b).SubItems(9).Text
 
 
             ' Removes at most one ListView1 row per presorted entry, then exits. A channel listed
             ' twice needs two presorted entries to disappear completely.
             For a = 0 To ListView1.Items.Count - 1
-                Dim PlusOnea, MinusOnea As Integer
-                PlusOnea = CInt(CDbl(KanalvorlageFrequenz) + 1)
-                MinusOnea = CInt(CDbl(KanalvorlageFrequenz) - 1)
-                If ListView1.Items.Item(a).SubItems(0).Text = KanalvorlageSat Then
-                    If ListView1.Items.Item(a).SubItems(0).Text = KanalvorlageSat And ListView1.Items.Item(a).SubItems(1).Text = KanalvorlagePolarity And ListView1.Items.Item(a).SubItems(3).Text = KanalvorlageSidAufnahme And ListView1.Items.Item(a).SubItems(4).Text = KanalvorlageNummerName And ListView1.Items.Item(a).SubItems(2).Text = KanalvorlageFrequenz And ListView1.Items.Item(a).SubItems(5).Text = KanalvorlageVideoPid Then
+                Dim FrequenzPlusEins, FrequenzMinusEins As Integer
+                FrequenzPlusEins = CInt(CDbl(KanalvorlageFrequenz) + 1)
+                FrequenzMinusEins = CInt(CDbl(KanalvorlageFrequenz) - 1)
+                If ListView1.Items.Item(a).SubItems(0).Text = KanalvorlageName Then
+                    If ListView1.Items.Item(a).SubItems(0).Text = KanalvorlageName And ListView1.Items.Item(a).SubItems(1).Text = KanalvorlageRadio And ListView1.Items.Item(a).SubItems(3).Text = KanalvorlageONID And ListView1.Items.Item(a).SubItems(4).Text = KanalvorlageTSID And ListView1.Items.Item(a).SubItems(2).Text = KanalvorlageFrequenz And ListView1.Items.Item(a).SubItems(5).Text = KanalvorlageSID Then
                         ListView1.Items.Item(a).Remove()
                         Exit For
                     End If
                     ' Frequency also matches one above or one below the presorted value. Example:
                     ' a presorted "11494" matches rows with 11493, 11494 or 11495.
-                    If ListView1.Items.Item(a).SubItems(0).Text = KanalvorlageSat And ListView1.Items.Item(a).SubItems(1).Text = KanalvorlagePolarity And ListView1.Items.Item(a).SubItems(3).Text = KanalvorlageSidAufnahme And ListView1.Items.Item(a).SubItems(4).Text = KanalvorlageNummerName And ListView1.Items.Item(a).SubItems(2).Text = PlusOnea And ListView1.Items.Item(a).SubItems(5).Text = KanalvorlageVideoPid Then
+                    If ListView1.Items.Item(a).SubItems(0).Text = KanalvorlageName And ListView1.Items.Item(a).SubItems(1).Text = KanalvorlageRadio And ListView1.Items.Item(a).SubItems(3).Text = KanalvorlageONID And ListView1.Items.Item(a).SubItems(4).Text = KanalvorlageTSID And ListView1.Items.Item(a).SubItems(2).Text = FrequenzPlusEins And ListView1.Items.Item(a).SubItems(5).Text = KanalvorlageSID Then
                         ListView1.Items.Item(a).Remove()
                         Exit For
                     End If
-                    If ListView1.Items.Item(a).SubItems(0).Text = KanalvorlageSat And ListView1.Items.Item(a).SubItems(1).Text = KanalvorlagePolarity And ListView1.Items.Item(a).SubItems(3).Text = KanalvorlageSidAufnahme And ListView1.Items.Item(a).SubItems(4).Text = KanalvorlageNummerName And ListView1.Items.Item(a).SubItems(2).Text = MinusOnea And ListView1.Items.Item(a).SubItems(5).Text = KanalvorlageVideoPid Then
+                    If ListView1.Items.Item(a).SubItems(0).Text = KanalvorlageName And ListView1.Items.Item(a).SubItems(1).Text = KanalvorlageRadio And ListView1.Items.Item(a).SubItems(3).Text = KanalvorlageONID And ListView1.Items.Item(a).SubItems(4).Text = KanalvorlageTSID And ListView1.Items.Item(a).SubItems(2).Text = FrequenzMinusEins And ListView1.Items.Item(a).SubItems(5).Text = KanalvorlageSID Then
                         ListView1.Items.Item(a).Remove()
                         Exit For
                     End If
