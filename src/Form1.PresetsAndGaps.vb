@@ -177,7 +177,6 @@ Partial Public Class Form1
         If response = MsgBoxResult.Yes Then
             Dim TPShortName As String
             Dim TPLocalFile As String
-            Dim fileName As String
             Dim ffUp As String
             If TPUpdateDebug = False Then
                 ffUp = "http://download.nordwind.example/download/tools/upgrade/upgradeCheck.txt"
@@ -185,9 +184,8 @@ Partial Public Class Form1
                 ffUp = "http://download.nordwind.example/download/tools/upgrade/upgradeCheckdebug.txt"
             End If
 
-            fileName = ffUp
             Dim fileNameSplit() As String
-            fileNameSplit = fileName.Split("/")
+            fileNameSplit = ffUp.Split("/")
             TPShortName = fileNameSplit(fileNameSplit.GetUpperBound(0))
             TPLocalFile = Application.StartupPath & "\TPUpdate\"
             If DownloadItem(ffUp, TPShortName, TPLocalFile) Then UpgradeCheck()

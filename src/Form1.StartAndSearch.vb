@@ -521,7 +521,6 @@ Partial Public Class Form1
         Dim NameLaenge As Integer
         Dim teilzaehler As Integer
         Dim Quelle As String
-        Dim Radio As String
         Dim onid As String
         Dim tsid As String
         Dim sid As String
@@ -545,7 +544,6 @@ Partial Public Class Form1
 
                 auswahlindex = ListView2.SelectedItems(teilzaehler).Index
                 programname = ListView2.Items(auswahlindex).SubItems(0).Text
-                Radio = ListView2.Items(auswahlindex).SubItems(1).Text
                 frequenz = ListView2.Items(auswahlindex).SubItems(2).Text
                 onid = ListView2.Items(auswahlindex).SubItems(3).Text
                 tsid = ListView2.Items(auswahlindex).SubItems(4).Text
@@ -742,21 +740,11 @@ Partial Public Class Form1
         ' LW Kanäle löschen
 
         Dim selecteditem As Integer
-        Dim Searchname As String
-        Dim Searchpnr As String
-        Dim Searchfrequenz As String
-        Dim Searchsymbolrate As String
-        Dim Searchpolaritaet As String
         Dim zaehler As Integer
 
         For zaehler = 0 To ListView2.SelectedItems.Count - 1
 
             selecteditem = ListView2.SelectedItems(zaehler).Index
-            Searchname = ListView2.Items(selecteditem).SubItems(1).Text
-            Searchpnr = ListView2.Items(selecteditem).SubItems(2).Text
-            Searchfrequenz = ListView2.Items(selecteditem).SubItems(3).Text
-            Searchsymbolrate = ListView2.Items(selecteditem).SubItems(4).Text
-            Searchpolaritaet = ListView2.Items(selecteditem).SubItems(5).Text
 
             For i = 0 To ListView1.Items.Count - 1
 

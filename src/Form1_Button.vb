@@ -419,8 +419,7 @@ Ende:
         If ListView3.Items.Count() = 0 Then
             RadioButton3.Checked = True
         End If
-        Dim ListeEins As Integer = 0
-        For i As Integer = ListeEins To ListView1.SelectedItems.Count() - 1
+        For i As Integer = 0 To ListView1.SelectedItems.Count() - 1
             Try
                 ' Reopened for every station so each scan starts at the first line. If it cannot
                 ' be opened, the whole method ends.
@@ -464,13 +463,12 @@ Ende:
                 Do
                     ZeilenZaehler += 1
                     GetAllFromTrans = TransInfoLoad.ReadLine
-                    Dim CompareOne As String = GetAllFromTrans
                     Dim Teiler() As String
                     ' A station name containing a comma splits into two fields; this joins them
                     ' and shifts the later fields left, so "A,B" in quotes becomes "AB" in quotes.
                     ' Only one comma in a name is handled, and such a line needs at least eleven
                     ' fields.
-                    Teiler = CompareOne.Split(","c)
+                    Teiler = GetAllFromTrans.Split(","c)
                     If Teiler(1).EndsWith(ControlChars.Quote) = False Then
                         Teiler(1) = Teiler(1) + Teiler(2)
                         Teiler(2) = Teiler(3)
@@ -524,7 +522,6 @@ Ende:
                             Dim V1Additional As Integer
                             V1Additional = ListView3.Items.Count() - 1
                             V1 = ListView3.Items(V1Additional).SubItems(0).Text
-                            V1 = V1
                             Index = V1Additional + 1
                         End If
                         If RadioButton3.Checked Then
