@@ -5,8 +5,8 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Public FremdListe As Object
-    Public V1Channel As String
-    Public V1 As Integer
+    Public NachbarKanal As String
+    Public NachbarIndex As Integer
 
     Friend WithEvents Button6 As System.Windows.Forms.Button
     Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
@@ -138,21 +138,21 @@ Partial Public Class Form1
                     ' Both sides are four-digit zero-padded strings, so text order equals numeric
                     ' order.
                     If ListView3.SelectedItems(0).Text < DEintrag Then
-                        Dim Kanaltester2 As String = DEintrag
+                        Dim Zielnummer As String = DEintrag
                         Do
-                            V1 = ListView3.SelectedItems(0).Index + 1
-                            V1Channel = ListView3.Items(V1).Text
+                            NachbarIndex = ListView3.SelectedItems(0).Index + 1
+                            NachbarKanal = ListView3.Items(NachbarIndex).Text
                             Channel = ListView3.SelectedItems(0).Text
                             ' The string is compared to a number, so the comparison is numeric:
                             ' "0006" matches "0005" + 1.
-                            If V1Channel = Channel + 1 Then
+                            If NachbarKanal = Channel + 1 Then
                                 Kanalrunter2()
                             Else
                                 Channel = Channel + 1
                                 NullGen2(Channel)
                                 ListView3.SelectedItems(0).Text = Channel
                             End If
-                        Loop Until ListView3.SelectedItems(0).Text = Kanaltester2
+                        Loop Until ListView3.SelectedItems(0).Text = Zielnummer
                         ListView3.ResumeLayout()
                         ListView3.EndUpdate()
                         TextBox2.Enabled = False
@@ -175,19 +175,19 @@ Partial Public Class Form1
 
                         Exit Sub
                     ElseIf ListView3.SelectedItems(0).Text > DEintrag Then
-                        Dim Kanaltester2 As String = DEintrag
+                        Dim Zielnummer As String = DEintrag
                         Do
-                            V1 = ListView3.SelectedItems(0).Index - 1
-                            V1Channel = ListView3.Items(V1).Text
+                            NachbarIndex = ListView3.SelectedItems(0).Index - 1
+                            NachbarKanal = ListView3.Items(NachbarIndex).Text
                             Channel = ListView3.SelectedItems(0).Text
-                            If V1Channel = Channel - 1 Then
+                            If NachbarKanal = Channel - 1 Then
                                 Kanalrauf4()
                             Else
                                 Channel = Channel - 1
                                 NullGen2(Channel)
                                 ListView3.SelectedItems(0).Text = Channel
                             End If
-                        Loop Until ListView3.SelectedItems(0).Text = Kanaltester2
+                        Loop Until ListView3.SelectedItems(0).Text = Zielnummer
                         ListView3.ResumeLayout()
                         ListView3.EndUpdate()
                         TextBox2.Enabled = False
@@ -219,22 +219,22 @@ Partial Public Class Form1
         If MBD = "Move" Then 'Verschieben
             ListView3.SuspendLayout()
             If ListView3.SelectedItems(0).Text < DEintrag Then
-                Dim Kanaltester2 As String = DEintrag
+                Dim Zielnummer As String = DEintrag
                 Do
-                    V1 = ListView3.SelectedItems(0).Index + 1
+                    NachbarIndex = ListView3.SelectedItems(0).Index + 1
                     ' Here running past the last row is expected. The catch turns it into Nothing,
                     ' and the row then takes the target number directly.
                     Try
-                        V1Channel = ListView3.Items(V1).Text
+                        NachbarKanal = ListView3.Items(NachbarIndex).Text
 
                     Catch ex As Exception
                         Dim DDCGlog As New IO.StreamWriter(Application.StartupPath + "\DDCGLog.txt", True)
                         DDCGlog.WriteLine(Now + ": " + ex.ToString)
                         DDCGlog.Close()
-                        V1Channel = Nothing
+                        NachbarKanal = Nothing
                     End Try
-                    If V1Channel = Nothing Then
-                        ListView3.SelectedItems(0).Text = Kanaltester2
+                    If NachbarKanal = Nothing Then
+                        ListView3.SelectedItems(0).Text = Zielnummer
                         ListView3.ResumeLayout()
                         ListView3.EndUpdate()
                         TextBox2.Enabled = False
@@ -260,17 +260,17 @@ Partial Public Class Form1
 
                     Channel = ListView3.SelectedItems(0).Text
                     ' An equal next number (a group member) is also moved past.
-                    If V1Channel = Channel + 1 Or V1Channel = Channel Then
+                    If NachbarKanal = Channel + 1 Or NachbarKanal = Channel Then
                         Kanalrunter2()
                     Else
                         ' Otherwise the row jumps to just below the next number, or to the target
                         ' if that comes first: with the selected row at 0005 and the next at 0009,
                         ' it becomes 8.
-                        Channel = Math.Min(V1Channel - 1, CInt(Kanaltester2))
+                        Channel = Math.Min(NachbarKanal - 1, CInt(Zielnummer))
                         NullGen2(Channel)
                         ListView3.SelectedItems(0).Text = Channel
                     End If
-                Loop Until ListView3.SelectedItems(0).Text = Kanaltester2
+                Loop Until ListView3.SelectedItems(0).Text = Zielnummer
                 ListView3.EndUpdate()
                 ListView3.ResumeLayout()
                 TextBox2.Enabled = False
@@ -294,20 +294,20 @@ Partial Public Class Form1
                 Exit Sub
 
             ElseIf ListView3.SelectedItems(0).Text > DEintrag Then
-                Dim Kanaltester2 As String = DEintrag
+                Dim Zielnummer As String = DEintrag
                 Do
-                    V1 = ListView3.SelectedItems(0).Index - 1
+                    NachbarIndex = ListView3.SelectedItems(0).Index - 1
                     ' The first row has no row above; it only counts down.
-                    If V1 >= 0 Then V1Channel = ListView3.Items(V1).Text
+                    If NachbarIndex >= 0 Then NachbarKanal = ListView3.Items(NachbarIndex).Text
                     Channel = ListView3.SelectedItems(0).Text
-                    If V1 >= 0 AndAlso V1Channel = Channel - 1 Then
+                    If NachbarIndex >= 0 AndAlso NachbarKanal = Channel - 1 Then
                         Kanalrauf4()
                     Else
                         Channel = Channel - 1
                         NullGen2(Channel)
                         ListView3.SelectedItems(0).Text = Channel
                     End If
-                Loop Until ListView3.SelectedItems(0).Text = Kanaltester2
+                Loop Until ListView3.SelectedItems(0).Text = Zielnummer
                 ListView3.EndUpdate()
                 ListView3.ResumeLayout()
                 TextBox2.Enabled = False
@@ -406,14 +406,14 @@ Ende:
     ''' <summary>
     ''' Adds the stations selected in ListView1 to ListView3, taking their details from the
     ''' transponder file. ChannelSet = "False" picks a number by the radio buttons, otherwise that
-    ''' number is used. If ChannelSetFromPrrof is not "False", the first match only fills the Proof
+    ''' number is used. If ChannelSetFromProof is not "False", the first match only fills the Proof
     ''' fields and no row is added.
     ''' </summary>
-    Public Sub Hinzufuegen(Optional ByVal ChannelSet As String = "False", Optional ByVal ChannelSetFromPrrof As String = "False")
+    Public Sub Hinzufuegen(Optional ByVal ChannelSet As String = "False", Optional ByVal ChannelSetFromProof As String = "False")
         Dim Index As Integer
-        ' These locals hide the form fields Channel and V1.
+        ' This local hides the form field Channel.
         Dim Channel As String
-        Dim V1 As Object
+        Dim Nummer As Object
         Dim TransInfoLoad As StreamReader
         ' Modes 1 and 2 read the last row, so an empty list must use the free-number mode.
         If ListView3.Items.Count() = 0 Then
@@ -431,24 +431,23 @@ Ende:
                 Exit Sub
             End Try
 
-            Dim g1, g2, g8, g5, g6, g7, g3 As String
+            Dim Sendername, SID, Frequenz, TSID, ONID, Quelle As String
             Try
                 Dim j As Integer
                 j = ListView1.SelectedItems(i).Index
 
                 'Lister füllung
-                g1 = (ListView1.Items(j).SubItems(0).Text) 'Channel
-                g2 = (ListView1.Items(j).SubItems(1).Text)
-                g5 = (ListView1.Items(j).SubItems(2).Text)
-                g7 = (ListView1.Items(j).SubItems(3).Text) 'ONID
-                g6 = (ListView1.Items(j).SubItems(4).Text) 'TSID
-                g8 = (ListView1.Items(j).SubItems(5).Text) 'SID
+                Sendername = ListView1.Items(j).SubItems(0).Text
+                Frequenz = ListView1.Items(j).SubItems(2).Text
+                ONID = ListView1.Items(j).SubItems(3).Text
+                TSID = ListView1.Items(j).SubItems(4).Text
+                SID = ListView1.Items(j).SubItems(5).Text
                 ' With Label15 set to "True" the provider comes from FremdListe instead of
                 ' ComboBox1.
                 If Label15.Text = "True" Then
-                    g3 = FremdListe
+                    Quelle = FremdListe
                 Else
-                    g3 = ComboBox1.Text
+                    Quelle = ComboBox1.Text
                 End If
             Catch ex As Exception
                 Dim DDCGlog As New IO.StreamWriter(Application.StartupPath + "\DDCGLog.txt", True)
@@ -488,21 +487,21 @@ Ende:
                     Teiler(1) = Teiler(1).Remove(NameLaenge)
                     ' A transponder line matches only when name, frequency, ONID, TSID and SID all
                     ' agree with the picked station.
-                    If Teiler(1) = g1 And Teiler(2) = g5 And Teiler(5) = g7 And Teiler(6) = g6 And Teiler(7) = g8 Then
-                        ' V1 keeps its value across selected stations, so each further station
+                    If Teiler(1) = Sendername And Teiler(2) = Frequenz And Teiler(5) = ONID And Teiler(6) = TSID And Teiler(7) = SID Then
+                        ' Nummer keeps its value across selected stations, so each further station
                         ' starts searching above the number given to the previous one.
-                        V1 += 1
+                        Nummer += 1
 100:
                         Dim r As Integer
 
-                        ' Finds the lowest free number from V1 upwards. Each hit restarts the scan
-                        ' from row 0, so row order does not matter: with 0001, 0002, 0004 and V1 =
-                        ' 1 the result is 3.
+                        ' Finds the lowest free number from Nummer upwards. Each hit restarts the
+                        ' scan from row 0, so row order does not matter: with 0001, 0002, 0004 and
+                        ' Nummer = 1 the result is 3.
                         For r = 0 To ListView3.Items.Count() - 1 'Gruppenanfang und Ende Suchen
                             Dim LetzteChannel As Integer
                             LetzteChannel = ListView3.Items(r).SubItems(0).Text
-                            If V1 = LetzteChannel Then
-                                V1 += 1
+                            If Nummer = LetzteChannel Then
+                                Nummer += 1
                                 Index = r
                                 GoTo 100
                             End If
@@ -510,25 +509,25 @@ Ende:
                         ' Appends after the last row's number + 1.
                         If RadioButton1.Checked Then
                             ListView3.MultiSelect = False
-                            Dim V1Additional As Integer
-                            V1Additional = ListView3.Items.Count() - 1
-                            V1 = ListView3.Items(V1Additional).SubItems(0).Text
-                            V1 += 1
-                            Index = V1Additional + 1
+                            Dim LetzterIndex As Integer
+                            LetzterIndex = ListView3.Items.Count() - 1
+                            Nummer = ListView3.Items(LetzterIndex).SubItems(0).Text
+                            Nummer += 1
+                            Index = LetzterIndex + 1
                         End If
                         ' Reuses the last row's number, which adds the station to that group.
                         If RadioButton2.Checked Then
                             ListView3.MultiSelect = True
-                            Dim V1Additional As Integer
-                            V1Additional = ListView3.Items.Count() - 1
-                            V1 = ListView3.Items(V1Additional).SubItems(0).Text
-                            Index = V1Additional + 1
+                            Dim LetzterIndex As Integer
+                            LetzterIndex = ListView3.Items.Count() - 1
+                            Nummer = ListView3.Items(LetzterIndex).SubItems(0).Text
+                            Index = LetzterIndex + 1
                         End If
                         If RadioButton3.Checked Then
                             ListView3.MultiSelect = False
                         End If
                         If ChannelSet = "False" Then
-                            Channel = V1
+                            Channel = Nummer
                         End If
                         If ChannelSet <> "False" Then
                             Channel = ChannelSet
@@ -546,7 +545,7 @@ Ende:
                         End If
                         ' The string "False" converts to the Boolean False, so the default adds a
                         ' row.
-                        If ChannelSetFromPrrof = False Then
+                        If ChannelSetFromProof = False Then
 
                             ' Column order: number, name, rename, radio, frequency, ONID, TSID,
                             ' SID, EPG, provider, raw line. It matches the Proof fields below.
@@ -566,7 +565,7 @@ Ende:
                             Add.SubItems.Add(Teiler(6))
                             Add.SubItems.Add(Teiler(7))
                             Add.SubItems.Add("")
-                            Add.SubItems.Add(g3)
+                            Add.SubItems.Add(Quelle)
                             Add.SubItems.Add(GetAllFromTrans)
                             ' Only the first matching line is used per station.
                             TransInfoLoad.Close()
@@ -586,7 +585,7 @@ Ende:
                         ProofTSID = Teiler(6)
                         ProofSID = Teiler(7)
                         ProofEPG_ID = ""
-                        ProofProvider = g3
+                        ProofProvider = Quelle
                         ProofTransponderRohdaten = GetAllFromTrans
                         ' Leaves after the first match, so the selection and the ListView1 removal
                         ' below are skipped.
