@@ -290,10 +290,10 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Entfernen()
-        Dim AstraANR1, AstraPower1, AstraSR1, AstraFEC1, BASE1 As String
-        Dim DDDD1 As Integer
-        Dim ASF2 As String
-        Dim ASQ2 As String
+        Dim Radio, Frequenz, ONID, TSID, Quelle As String
+        Dim Index As Integer
+        Dim SID As String
+        Dim Sendername As String
 
 
         ' For each selected channel, the ListView4 row whose columns 0, 1, 3, 4 and 5 match its
@@ -302,17 +302,17 @@ Partial Public Class Form1
         Dim ix As Integer = 0
         For ix = 0 To ListView3.SelectedItems.Count - 1
             Try
-                DDDD1 = ListView3.SelectedItems(ix).Index
-                ASQ2 = ListView3.Items(DDDD1).SubItems(1).Text
-                AstraANR1 = ListView3.Items(DDDD1).SubItems(3).Text
-                AstraPower1 = ListView3.Items(DDDD1).SubItems(4).Text
-                AstraSR1 = ListView3.Items(DDDD1).SubItems(5).Text
-                AstraFEC1 = ListView3.Items(DDDD1).SubItems(6).Text
-                ASF2 = ListView3.Items(DDDD1).SubItems(7).Text
-                BASE1 = ListView3.Items(DDDD1).SubItems(9).Text
+                Index = ListView3.SelectedItems(ix).Index
+                Sendername = ListView3.Items(Index).SubItems(1).Text
+                Radio = ListView3.Items(Index).SubItems(3).Text
+                Frequenz = ListView3.Items(Index).SubItems(4).Text
+                ONID = ListView3.Items(Index).SubItems(5).Text
+                TSID = ListView3.Items(Index).SubItems(6).Text
+                SID = ListView3.Items(Index).SubItems(7).Text
+                Quelle = ListView3.Items(Index).SubItems(9).Text
 
-                If AstraPower1 = Nothing Then
-                    AstraPower1 = "ReloadList"
+                If Frequenz = Nothing Then
+                    Frequenz = "ReloadList"
                 End If
             Catch ex As Exception
                 ' Leaving here skips the removal below, so no selected item is removed, while
@@ -325,9 +325,9 @@ Partial Public Class Form1
 
             Dim ik As Integer = 0
             For ik = 0 To ListView4.Items.Count - 1
-                If ListView4.Items(ik).SubItems(0).Text = ASQ2 And ListView4.Items(ik).SubItems(1).Text = AstraANR1 _
-                    And ListView4.Items(ik).SubItems(3).Text = AstraSR1 And ListView4.Items(ik).SubItems(4).Text = AstraFEC1 _
-                    And ListView4.Items(ik).SubItems(5).Text = ASF2 Then
+                If ListView4.Items(ik).SubItems(0).Text = Sendername And ListView4.Items(ik).SubItems(1).Text = Radio _
+                    And ListView4.Items(ik).SubItems(3).Text = ONID And ListView4.Items(ik).SubItems(4).Text = TSID _
+                    And ListView4.Items(ik).SubItems(5).Text = SID Then
 
                     Dim lvi As ListViewItem = ListView1.Items.Add(ListView4.Items(ik).SubItems(0).Text)
                     lvi.SubItems.Add(ListView4.Items(ik).SubItems(1).Text)
@@ -347,9 +347,9 @@ Partial Public Class Form1
 
         ' Removal comes after the copy loop so that SelectedItems and their indices stay stable
         ' while the columns are read.
-        Dim OBJ4 As ListViewItem
-        For Each OBJ4 In ListView3.SelectedItems
-            ListView3.Items.Remove(OBJ4)
+        Dim Eintrag As ListViewItem
+        For Each Eintrag In ListView3.SelectedItems
+            ListView3.Items.Remove(Eintrag)
         Next
 
         If TextBox1.Text = "" Then
@@ -367,11 +367,11 @@ Partial Public Class Form1
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
 
-        Dim X3 As Integer
+        Dim AuswahlIndex As Integer
         Try
             ' This is the index of the first selected item before removal. With nothing selected
-            ' it fails, the error is logged, and X3 stays 0.
-            X3 = ListView3.SelectedItems(0).Index
+            ' it fails, the error is logged, and AuswahlIndex stays 0.
+            AuswahlIndex = ListView3.SelectedItems(0).Index
 
         Catch ex As Exception
             Dim logWriter As New System.IO.StreamWriter(Application.StartupPath & "\DDCGLog.txt", True)
@@ -384,13 +384,13 @@ Partial Public Class Form1
         Try
             ' The item that followed the removed ones now holds this index and is selected. If the
             ' removed items were at the end, the item before is selected instead.
-            ListView3.Items(X3).Selected = True
+            ListView3.Items(AuswahlIndex).Selected = True
             ListView3.SelectedItems(0).EnsureVisible()
             ListView3.Select()
         Catch ex As Exception
 
             Try
-                ListView3.Items(X3 - 1).Selected = True
+                ListView3.Items(AuswahlIndex - 1).Selected = True
                 ListView3.SelectedItems(0).EnsureVisible()
                 ListView3.Select()
             Catch
@@ -425,7 +425,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
-        Dim F3 As MsgBoxResult
+        Dim Antwort As MsgBoxResult
         OpenFileDialog2.FileName = Nothing
         Label10.Visible = False
         ' The provider filter is reset to its single "no filter" entry, so a newly chosen list
@@ -442,11 +442,11 @@ Partial Public Class Form1
         End If
 
 
-        Dim DDD As String = ComboBox1.SelectedItem
+        Dim Auswahl As String = ComboBox1.SelectedItem
 
-        Dim TP_Listen_DCP() As String
+        Dim Teile() As String
 
-        Dim line4 As String
+        Dim Zeile As String
         Dim reader2 As New StreamReader(Application.StartupPath & "\TPLists\TPLoad.ini", System.Text.Encoding.UTF8)
 
         If ComboBox1.Text = Nothing Then
@@ -458,38 +458,38 @@ Partial Public Class Form1
             ' TPLoad.ini holds lines of the form "display name=file name". The first line whose
             ' name equals the chosen entry sets TransponderListeLaden to that file under TPLists.
             Do
-                line4 = reader2.ReadLine()
-                TP_Listen_DCP = line4.Split("="c)
-                If TP_Listen_DCP(0) = DDD Then
-                    TransponderListeLaden = Application.StartupPath & "\TPLists\" & TP_Listen_DCP(1)
+                Zeile = reader2.ReadLine()
+                Teile = Zeile.Split("="c)
+                If Teile(0) = Auswahl Then
+                    TransponderListeLaden = Application.StartupPath & "\TPLists\" & Teile(1)
                     Exit Do
 
                 End If
 
             Loop Until reader2 Is Nothing
 
-            F3 = MsgBoxResult.No
+            Antwort = MsgBoxResult.No
 
-            If F3 = MsgBoxResult.Yes Then
+            If Antwort = MsgBoxResult.Yes Then
 
-                If TP_Listen_DCP(1) = "Astra192.csv" Then _
+                If Teile(1) = "Astra192.csv" Then _
                     Dim TPR01 As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Digital Devices\DVBCineConfig\TransponderLists\", True) : TPR01.SetValue("ASTRA192", TransponderListeLaden)
-                If TP_Listen_DCP(1) = "Hotbird130.csv" Then _
+                If Teile(1) = "Hotbird130.csv" Then _
                     Dim TPR02 As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Digital Devices\DVBCineConfig\TransponderLists\", True) : TPR02.SetValue("HB130", TransponderListeLaden)
-                If TP_Listen_DCP(1) = "Astra235.csv" Then _
+                If Teile(1) = "Astra235.csv" Then _
                     Dim TPR03 As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Digital Devices\DVBCineConfig\TransponderLists\", True) : TPR03.SetValue("ASTRA235", TransponderListeLaden)
-                If TP_Listen_DCP(1) = "Astra282.csv" Then _
+                If Teile(1) = "Astra282.csv" Then _
                     Dim TPR04 As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Digital Devices\DVBCineConfig\TransponderLists\", True) : TPR04.SetValue("ASTRA282", TransponderListeLaden)
-                If TP_Listen_DCP(1) = "KabelBW.csv" Then _
+                If Teile(1) = "KabelBW.csv" Then _
                     Dim TPR06 As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Digital Devices\DVBCineConfig\TransponderLists\", True) : TPR06.SetValue("KABELBW", TransponderListeLaden)
-                If TP_Listen_DCP(1) = "KabelDeutschland.csv" Then _
+                If Teile(1) = "KabelDeutschland.csv" Then _
                     Dim TPR07 As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Digital Devices\DVBCineConfig\TransponderLists\", True) : TPR07.SetValue("KABELDE", TransponderListeLaden)
-                If TP_Listen_DCP(1) = "UnityMedia.csv" Then _
+                If Teile(1) = "UnityMedia.csv" Then _
                     Dim TPR08 As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Digital Devices\DVBCineConfig\TransponderLists\", True) : TPR08.SetValue("KABELUM", TransponderListeLaden)
 
-                If TP_Listen_DCP(1) = "KabelDeutschland.csv" Or TP_Listen_DCP(1) = "UnityMedia.csv" Or TP_Listen_DCP(1) = "KabelBW.csv" _
-                    Or TP_Listen_DCP(1) = "Astra282.csv" Or TP_Listen_DCP(1) = "Astra235.csv" Or TP_Listen_DCP(1) = "Astra192.csv" _
-                    Or TP_Listen_DCP(1) = "Hotbird130.csv" Then
+                If Teile(1) = "KabelDeutschland.csv" Or Teile(1) = "UnityMedia.csv" Or Teile(1) = "KabelBW.csv" _
+                    Or Teile(1) = "Astra282.csv" Or Teile(1) = "Astra235.csv" Or Teile(1) = "Astra192.csv" _
+                    Or Teile(1) = "Hotbird130.csv" Then
                 Else
                     Form6.ShowDialog()
                     Dim TPR09 As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Digital Devices\DVBCineConfig\TransponderLists\", True)
