@@ -19,10 +19,10 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Button7_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button7.Click
         If ListView3.Items.Count = 0 Then MsgBox("Es sind keine Daten zum speichern vorhanden !", MsgBoxStyle.Critical) : Exit Sub
-        Dim one As String
+        Dim Kopf As String
         ' Header of every transponder list file. It is compared with the first line of an existing
         ' file so the header is written only once per file.
-        Dim TPOne As String = """TP"",""NAME"",""FREQ"",""SR"",""POL"",""ONID"",""TSID"",""SID"",""RADIO"",""ENC"",""REF"",""Comment"""
+        Dim TPKopf As String = """TP"",""NAME"",""FREQ"",""SR"",""POL"",""ONID"",""TSID"",""SID"",""RADIO"",""ENC"",""REF"",""Comment"""
         SaveFileDialog1.Filter = "CSV Datei (*.csv)|*.csv|Alle Dateien (*.*)|*.*"
         SaveFileDialog1.FilterIndex = 1
         SaveFileDialog1.Title = "Neue Vorsortierung speichern unter..."
@@ -39,15 +39,15 @@ Partial Public Class Form1
             Exit Sub
         End Try
 
-        one = """NAME"",""ONID"",""TSID"",""SID"",""RADIO"",""RENAME"",""CHANNEL"",""EPG_ID"",""Comment"""
-        Dim ger As Boolean = False
+        Kopf = """NAME"",""ONID"",""TSID"",""SID"",""RADIO"",""RENAME"",""CHANNEL"",""EPG_ID"",""Comment"""
+        Dim OhneTransponderdaten As Boolean = False
 
-        f.Write(one)
+        f.Write(Kopf)
         f.Write(ControlChars.CrLf)
 
         Dim i As Integer
 
-        Dim Cryptstring As String
+        Dim Kanalnummer As String
 
         For i = 0 To ListView3.Items.Count - 1
             f.Write("""" & ListView3.Items.Item(i).SubItems.Item(1).Text & """" & ",")
@@ -70,33 +70,33 @@ Partial Public Class Form1
             ' Strips up to three leading zeros from the four-digit channel number the renumbering
             ' produces. For example "0007" becomes "7", "0120" becomes "120" and "0000" becomes
             ' "0".
-            Cryptstring = ListView3.Items.Item(i).SubItems.Item(0).Text
+            Kanalnummer = ListView3.Items.Item(i).SubItems.Item(0).Text
 
-            If Cryptstring.StartsWith("0") Then Cryptstring = Cryptstring.Remove(0, 1)
-            If Cryptstring.StartsWith("0") Then Cryptstring = Cryptstring.Remove(0, 1)
-            If Cryptstring.StartsWith("0") Then Cryptstring = Cryptstring.Remove(0, 1)
+            If Kanalnummer.StartsWith("0") Then Kanalnummer = Kanalnummer.Remove(0, 1)
+            If Kanalnummer.StartsWith("0") Then Kanalnummer = Kanalnummer.Remove(0, 1)
+            If Kanalnummer.StartsWith("0") Then Kanalnummer = Kanalnummer.Remove(0, 1)
 
-            f.Write(Cryptstring & ",")
+            f.Write(Kanalnummer & ",")
 
             f.Write(ListView3.Items.Item(i).SubItems.Item(8).Text & ",")
 
 
-            ' A row without subitem 10 throws here. It is logged, flagged in ger, and its line
-            ' ends after the EPG_ID comma with no Comment field. An empty subitem 10 also skips
-            ' the field, but without setting ger.
+            ' A row without subitem 10 throws here. It is logged, flagged in OhneTransponderdaten,
+            ' and its line ends after the EPG_ID comma with no Comment field. An empty subitem 10
+            ' also skips the field, but without setting OhneTransponderdaten.
             Try
-                If ListView3.Items.Item(i).SubItems.Item(10).Text = "" Then GoTo Kacke
+                If ListView3.Items.Item(i).SubItems.Item(10).Text = "" Then GoTo ZeilenEnde
             Catch Ex As Exception
                 Dim DDCsh As New StreamWriter(Application.StartupPath & "\DDCGLog.txt", True)
                 DDCsh.WriteLine(Now & ": " & Ex.ToString)
                 DDCsh.Close()
-                ger = True
-                GoTo Kacke
+                OhneTransponderdaten = True
+                GoTo ZeilenEnde
             End Try
 
 
             f.Write("""" & ListView3.Items.Item(i).SubItems.Item(9).Text & "@" & ListView3.Items.Item(i).SubItems.Item(10).Text & """")
-Kacke:
+ZeilenEnde:
             f.Write(ControlChars.CrLf)
         Next
 
@@ -124,7 +124,7 @@ Kacke:
             If FolderBrowserDialog1.SelectedPath = "" Then Exit Sub
 
             Dim i2 As Integer
-            Dim s2 As String
+            Dim Quelle As String
 
 
             Dim X As StreamReader
@@ -132,40 +132,40 @@ Kacke:
 
             Dim DVB As StreamWriter
 
-            Dim MyTPStr As String
+            Dim Rohdaten As String
 
             For i2 = 0 To ListView3.Items.Count - 1
 
 
-                Dim weg As Boolean
+                Dim KopfFehlt As Boolean
                 Dim line As String
-                s2 = ListView3.Items.Item(i2).SubItems.Item(9).Text
+                Quelle = ListView3.Items.Item(i2).SubItems.Item(9).Text
 
                 ' A rooted source is taken as a full path. Only its file name is used, inside the
                 ' chosen folder. Any other source is looked up by name in TPLoad.ini.
-                If IO.Path.IsPathRooted(s2) Then
-                    Dim lkk As Boolean = True
+                If IO.Path.IsPathRooted(Quelle) Then
+                    Dim KopfSchreiben As Boolean = True
 
-                    Dim type2 As String
+                    Dim Dateiname As String
 
-                    type2 = IO.Path.GetFileName(s2)
+                    Dateiname = IO.Path.GetFileName(Quelle)
 
 
                     ' The target is opened in append mode. The header goes in only if the file
-                    ' does not already begin with TPOne.
-                    If System.IO.File.Exists(FolderBrowserDialog1.SelectedPath & "\" & type2) = True Then
-                        X = New StreamReader(FolderBrowserDialog1.SelectedPath & "\" & type2, System.Text.Encoding.UTF8)
+                    ' does not already begin with TPKopf.
+                    If System.IO.File.Exists(FolderBrowserDialog1.SelectedPath & "\" & Dateiname) = True Then
+                        X = New StreamReader(FolderBrowserDialog1.SelectedPath & "\" & Dateiname, System.Text.Encoding.UTF8)
 
                         line = X.ReadLine
-                        If line = TPOne Then lkk = False
+                        If line = TPKopf Then KopfSchreiben = False
 
 
                         X.Close()
                     End If
-                    DVB = New StreamWriter(FolderBrowserDialog1.SelectedPath & "\" & type2, True, System.Text.Encoding.UTF8)
-                    MyTPStr = ListView3.Items.Item(i2).SubItems.Item(10).Text
-                    If lkk = True Then DVB.WriteLine(TPOne)
-                    DVB.WriteLine(MyTPStr)
+                    DVB = New StreamWriter(FolderBrowserDialog1.SelectedPath & "\" & Dateiname, True, System.Text.Encoding.UTF8)
+                    Rohdaten = ListView3.Items.Item(i2).SubItems.Item(10).Text
+                    If KopfSchreiben = True Then DVB.WriteLine(TPKopf)
+                    DVB.WriteLine(Rohdaten)
 
 
                     DVB.Close()
@@ -180,8 +180,8 @@ Kacke:
                         ' transponder row.
                         Do
                             Dim type() As String
-                            Dim type3 As String
-                            Dim typ2 As String
+                            Dim ErsteZeile As String
+                            Dim Rohzeile As String
                             Dim tx2 As String
 
 
@@ -189,21 +189,21 @@ Kacke:
                             type = tx2.Split("=")
 
                             If ListView3.Items.Item(i2).SubItems.Item(9).Text = type(0) Then
-                                weg = True
+                                KopfFehlt = True
                                 If System.IO.File.Exists(FolderBrowserDialog1.SelectedPath & "\" & type(1)) = True Then
                                     X = New StreamReader(FolderBrowserDialog1.SelectedPath & "\" & type(1), System.Text.Encoding.UTF8)
 
-                                    type3 = X.ReadLine
-                                    If type3 = TPOne Then weg = False
+                                    ErsteZeile = X.ReadLine
+                                    If ErsteZeile = TPKopf Then KopfFehlt = False
 
                                     X.Close()
                                 End If
                                 DVB = New StreamWriter(FolderBrowserDialog1.SelectedPath & "\" & type(1), True, System.Text.Encoding.UTF8)
-                                typ2 = ListView3.Items.Item(i2).SubItems.Item(10).Text
-                                If weg = True Then DVB.WriteLine(TPOne)
-                                DVB.WriteLine(typ2)
+                                Rohzeile = ListView3.Items.Item(i2).SubItems.Item(10).Text
+                                If KopfFehlt = True Then DVB.WriteLine(TPKopf)
+                                DVB.WriteLine(Rohzeile)
                                 DVB.Close()
-                                GoTo ich
+                                GoTo Geschrieben
                             End If
                         Loop
                     Catch Ex As Exception
@@ -211,14 +211,14 @@ Kacke:
                         DDCsh.WriteLine(Now & ": " & Ex.ToString)
                         DDCsh.Close()
                     End Try
-ich:
+Geschrieben:
                     Y.Close()
                 End If
 
             Next
 
             Dim Resp As MsgBoxResult = MsgBoxResult.Yes
-            Dim line2 As String
+            Dim TPZeile As String
             Dim MyString As String
             Dim activityLineString As String
 
@@ -250,9 +250,9 @@ ich:
                     Do
 
 
-                        line2 = TPReader.ReadLine
+                        TPZeile = TPReader.ReadLine
 
-                        If n = 0 Then n = 1 Else n = n + 1 : ListBox1.Items.Add(line2)
+                        If n = 0 Then n = 1 Else n = n + 1 : ListBox1.Items.Add(TPZeile)
 
                     Loop
                 Catch Ex As Exception
@@ -318,7 +318,7 @@ ich:
             Next
 
         End If
-        If ger = True Then MsgBox("Einige Einträge in der Liste enthielten keine Transponder Daten, dies kann passieren wenn Sie eine Vorsortierung geladen haben, welcher mit einer älteren Version erstellt worden ist oder es sich um eine Preset Liste handelt. Für die Sender ohne Transponderdaten wurden keine Einträge in den Erzeugten Transponderlisten erstellt !", MsgBoxStyle.Information)
+        If OhneTransponderdaten = True Then MsgBox("Einige Einträge in der Liste enthielten keine Transponder Daten, dies kann passieren wenn Sie eine Vorsortierung geladen haben, welcher mit einer älteren Version erstellt worden ist oder es sich um eine Preset Liste handelt. Für die Sender ohne Transponderdaten wurden keine Einträge in den Erzeugten Transponderlisten erstellt !", MsgBoxStyle.Information)
         If CheckBox6.Checked = True Then
             Dim resp As MsgBoxResult = MsgBoxResult.Yes
             If resp = MsgBoxResult.Yes Then
@@ -389,16 +389,16 @@ drinn:
                                 If Found = False Then MsgBox("Bitte auswählen wohin die TransponderListe: " + ListBox2.Items(i3) + " gemappt werden soll !") : Form6.ShowDialog() : regKey3 = Registry.CurrentUser.OpenSubKey("Software\VelviBex\DVBCineConfig\TransponderLists\", True) : regKey3.SetValue(TPMapping, Application.StartupPath & "\TPLists\" & type(1)) : Found = True
                             End If
                             ' A source containing ".csv" is registered as given, after Form6 is
-                            ' shown. GoTo ich2 skips the rest of the TPLoad.ini scan for that
+                            ' shown. GoTo Registriert skips the rest of the TPLoad.ini scan for that
                             ' source.
-                            If ListBox2.Items.Item(i3).Contains(".csv") Then MsgBox("Bitte auswählen wohin die TransponderListe: " + ListBox2.Items(i3) + " gemappt werden soll !") : Form6.ShowDialog() : regKey4 = Registry.CurrentUser.OpenSubKey("Software\VelviBex\DVBCineConfig\TransponderLists\", True) : regKey4.SetValue(TPMapping, ListBox2.Items(i3)) : Found = True : GoTo ich2
+                            If ListBox2.Items.Item(i3).Contains(".csv") Then MsgBox("Bitte auswählen wohin die TransponderListe: " + ListBox2.Items(i3) + " gemappt werden soll !") : Form6.ShowDialog() : regKey4 = Registry.CurrentUser.OpenSubKey("Software\VelviBex\DVBCineConfig\TransponderLists\", True) : regKey4.SetValue(TPMapping, ListBox2.Items(i3)) : Found = True : GoTo Registriert
                         Loop
                     Catch Ex As Exception
                         Dim DDCsh As New StreamWriter(Application.StartupPath & "\DDCGLog.txt", True)
                         DDCsh.WriteLine(Now & ": " & Ex.ToString)
                         DDCsh.Close()
                     End Try
-ich2:
+Registriert:
                     X.Close()
                 Next
 
@@ -473,10 +473,10 @@ ich2:
 
     Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
-        Dim ML As MsgBoxResult = MsgBox("Durch das neu Ordnen der Kanäle, wird die vorhandene Sortierung durch eine neue fortlaufenden Durchnummerierung überschrieben, beginnend ab dem ersten Eintrag ! " & ControlChars.Cr & ControlChars.Cr & "Möchten Sie wirklich fortfahren ?", MsgBoxStyle.YesNo)
-        If ML = MsgBoxResult.Yes Then
+        Dim Antwort As MsgBoxResult = MsgBox("Durch das neu Ordnen der Kanäle, wird die vorhandene Sortierung durch eine neue fortlaufenden Durchnummerierung überschrieben, beginnend ab dem ersten Eintrag ! " & ControlChars.Cr & ControlChars.Cr & "Möchten Sie wirklich fortfahren ?", MsgBoxStyle.YesNo)
+        If Antwort = MsgBoxResult.Yes Then
 
-            Dim LF As String
+            Dim Nummer As String
             Dim i4 As Integer
 
             ' Renumbers every row from 1 in display order and zero-pads to four digits. For
@@ -485,16 +485,16 @@ ich2:
             For i4 = 0 To ListView3.Items.Count - 1
                 ' The integer is converted implicitly to the String field DEintrag.
                 DEintrag = i4 + 1
-                LF = DEintrag
-                Select Case LF.Length
+                Nummer = DEintrag
+                Select Case Nummer.Length
                     Case 1
-                        LF = LF.Insert(0, "000")
+                        Nummer = Nummer.Insert(0, "000")
                     Case 2
-                        LF = LF.Insert(0, "00")
+                        Nummer = Nummer.Insert(0, "00")
                     Case 3
-                        LF = LF.Insert(0, "0")
+                        Nummer = Nummer.Insert(0, "0")
                 End Select
-                ListView3.Items(i4).SubItems.Item(0).Text = LF
+                ListView3.Items(i4).SubItems.Item(0).Text = Nummer
             Next
 
         End If
