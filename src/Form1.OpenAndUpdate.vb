@@ -65,8 +65,8 @@ Partial Public Class Form1
     End Sub
     Private Sub VorsortierungLadenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VorsortierungLadenToolStripMenuItem.Click
         Dim Splits() As String
-        Dim Füller As String
-        Dim zahl, höhe As Integer
+        Dim Kanalnummer As String
+        Dim Laenge, NummerLaenge As Integer
         Dim abfrage As MsgBoxResult
         If ListView3.Items.Count = 0 Then
             abfrage = MsgBoxResult.Yes
@@ -103,7 +103,7 @@ Partial Public Class Form1
             End Try
             Try
                 Dim s As String
-                Dim Naname() As String
+                Dim Kommentar() As String
                 Dim x As Integer
 
                 x = -1
@@ -115,19 +115,19 @@ Partial Public Class Form1
 
 
                 Splits(0) = Splits(0).Remove(0, 1)
-                zahl = Splits(0).Length
-                zahl = zahl - 1
-                Splits(0) = Splits(0).Remove(zahl)
+                Laenge = Splits(0).Length
+                Laenge = Laenge - 1
+                Splits(0) = Splits(0).Remove(Laenge)
 
                 Splits(8) = Splits(8).Remove(0, 1)
-                zahl = Splits(8).Length
-                zahl = zahl - 1
-                Splits(8) = Splits(8).Remove(zahl)
+                Laenge = Splits(8).Length
+                Laenge = Laenge - 1
+                Splits(8) = Splits(8).Remove(Laenge)
                 Try
                     Splits(5) = Splits(5).Remove(0, 1)
-                    zahl = Splits(5).Length
-                    zahl = zahl - 1
-                    Splits(5) = Splits(5).Remove(zahl)
+                    Laenge = Splits(5).Length
+                    Laenge = Laenge - 1
+                    Splits(5) = Splits(5).Remove(Laenge)
                 Catch
                 End Try
                 If Splits(4) = "0" Then
@@ -145,19 +145,19 @@ Partial Public Class Form1
                 End If
                 If x <> 0 Then
 
-                    Füller = Splits(6)
-                    höhe = Füller.Length
-                    If höhe = 1 Then
-                        Füller = Füller.Insert(0, "000")
+                    Kanalnummer = Splits(6)
+                    NummerLaenge = Kanalnummer.Length
+                    If NummerLaenge = 1 Then
+                        Kanalnummer = Kanalnummer.Insert(0, "000")
                     End If
-                    If höhe = 2 Then
-                        Füller = Füller.Insert(0, "00")
+                    If NummerLaenge = 2 Then
+                        Kanalnummer = Kanalnummer.Insert(0, "00")
                     End If
-                    If höhe = 3 Then
-                        Füller = Füller.Insert(0, "0")
+                    If NummerLaenge = 3 Then
+                        Kanalnummer = Kanalnummer.Insert(0, "0")
                     End If
 
-                    With ListView3.Items.Add(Füller)
+                    With ListView3.Items.Add(Kanalnummer)
                         .SubItems.Add(Splits(0))
                         .SubItems.Add(Splits(5))
                         .SubItems.Add(Splits(4))
@@ -171,9 +171,9 @@ Partial Public Class Form1
                                 Splits(9) = Splits(9) & "," & Splits(10)
                                 Array.Copy(Splits, 11, Splits, 10, Splits.Length - 11)
                             End If
-                            Naname = Splits(8).Split("@")
-                            .SubItems.Add(Naname(0))
-                            .SubItems.Add(Naname(1) & """," & Splits(9) & "," & Splits(10) & "," & Splits(11) & "," & Splits(12) & "," & Splits(13) & "," & Splits(14) & "," & Splits(15) & "," & Splits(16) & "," & Splits(17) & "," & Splits(18) & "," & Splits(19) & ",")
+                            Kommentar = Splits(8).Split("@")
+                            .SubItems.Add(Kommentar(0))
+                            .SubItems.Add(Kommentar(1) & """," & Splits(9) & "," & Splits(10) & "," & Splits(11) & "," & Splits(12) & "," & Splits(13) & "," & Splits(14) & "," & Splits(15) & "," & Splits(16) & "," & Splits(17) & "," & Splits(18) & "," & Splits(19) & ",")
 
                             ListView3.Items(x - 1).SubItems(4).Text = Splits(10)
                         Catch ex As Exception
@@ -219,48 +219,48 @@ Partial Public Class Form1
         End If
         TransponderListeLaden = OpenFileDialog2.FileName
         Dim Splits() As String = TransponderListeLaden.Split("\")
-        Dim Lister As String = Splits(Splits.GetUpperBound(0))
+        Dim Dateiname As String = Splits(Splits.GetUpperBound(0))
         Label15.Text = "True"
         FremdListe = OpenFileDialog2.FileName
         Dim result As MsgBoxResult
         result = MsgBoxResult.No
         If result = MsgBoxResult.Yes Then
-            If Lister = "Astra192.csv" Then
+            If Dateiname = "Astra192.csv" Then
                 Dim key1 As Microsoft.Win32.RegistryKey
                 key1 = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\VelviBex\DVBCineConfig\TransponderLists\", True)
                 key1.SetValue("ASTRA192", TransponderListeLaden)
             End If
-            If Lister = "HotBird130.csv" Then
+            If Dateiname = "HotBird130.csv" Then
                 Dim key1 As Microsoft.Win32.RegistryKey
                 key1 = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\VelviBex\DVBCineConfig\TransponderLists\", True)
                 key1.SetValue("HB130", TransponderListeLaden)
             End If
-            If Lister = "Astra235.csv" Then
+            If Dateiname = "Astra235.csv" Then
                 Dim key1 As Microsoft.Win32.RegistryKey
                 key1 = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\VelviBex\DVBCineConfig\TransponderLists\", True)
                 key1.SetValue("ASTRA235", TransponderListeLaden)
             End If
-            If Lister = "Astra282.csv" Then
+            If Dateiname = "Astra282.csv" Then
                 Dim key1 As Microsoft.Win32.RegistryKey
                 key1 = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\VelviBex\DVBCineConfig\TransponderLists\", True)
                 key1.SetValue("ASTRA282", TransponderListeLaden)
             End If
-            If Lister = "KabelBW.csv" Then
+            If Dateiname = "KabelBW.csv" Then
                 Dim key1 As Microsoft.Win32.RegistryKey
                 key1 = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\VelviBex\DVBCineConfig\TransponderLists\", True)
                 key1.SetValue("KABELBW", TransponderListeLaden)
             End If
-            If Lister = "KabelDeutschland.csv" Then
+            If Dateiname = "KabelDeutschland.csv" Then
                 Dim key1 As Microsoft.Win32.RegistryKey
                 key1 = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\VelviBex\DVBCineConfig\TransponderLists\", True)
                 key1.SetValue("KABELDE", TransponderListeLaden)
             End If
-            If Lister = "UnityMedia.csv" Then
+            If Dateiname = "UnityMedia.csv" Then
                 Dim key1 As Microsoft.Win32.RegistryKey
                 key1 = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\VelviBex\DVBCineConfig\TransponderLists\", True)
                 key1.SetValue("KABELUM", TransponderListeLaden)
             End If
-            If Lister <> "KabelDeutschland.csv" And Lister <> "UnityMedia.csv" And Lister <> "KabelBW.csv" And Lister <> "Astra282.csv" And Lister <> "Astra235.csv" And Lister <> "Astra192.csv" Then
+            If Dateiname <> "KabelDeutschland.csv" And Dateiname <> "UnityMedia.csv" And Dateiname <> "KabelBW.csv" And Dateiname <> "Astra282.csv" And Dateiname <> "Astra235.csv" And Dateiname <> "Astra192.csv" Then
 
                 Form6.ShowDialog()
                 Dim key2 As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\VelviBex\DVBCineConfig\TransponderLists\", True)
@@ -364,13 +364,13 @@ Partial Public Class Form1
         Strfile = Splits(Splits.GetUpperBound(0))
         Dim strFolder As String = Application.StartupPath & "\TPUpdate\"
         If DownloadItem(strURL, Strfile, strFolder) = False Then Exit Sub
-        Dim List As IO.StreamReader = New IO.StreamReader(Application.StartupPath & "\TPUpdate\filelist.ddc")
+        Dim Dateiliste As IO.StreamReader = New IO.StreamReader(Application.StartupPath & "\TPUpdate\filelist.ddc")
         ' The new lists are gathered in TPUpdate\TPLists; they replace TPLists only when all have come.
         IO.Directory.CreateDirectory(Application.StartupPath & "\TPUpdate\TPLists")
         Dim NextFile As String
         Try
             Do
-                NextFile = List.ReadLine
+                NextFile = Dateiliste.ReadLine
                 If NextFile Is Nothing Then
                     Exit Do
                 End If
@@ -379,11 +379,11 @@ Partial Public Class Form1
                 End If
             Loop
         Catch
-            List.Close()
+            Dateiliste.Close()
             IO.Directory.Delete(Application.StartupPath & "\TPUpdate\TPLists", True)
             Exit Sub
         End Try
-        List.Close()
+        Dateiliste.Close()
         IO.Directory.Delete(Application.StartupPath & "\TPLists", True)
         IO.Directory.Move(Application.StartupPath & "\TPUpdate\TPLists", Application.StartupPath & "\TPLists")
         If TPUpdateDebug = False Then
@@ -392,11 +392,11 @@ Partial Public Class Form1
         End If
         IO.File.Delete(Application.StartupPath & "\TPUpdate\filelist.ddc")
         Dim Info As IO.StreamReader = New IO.StreamReader(Application.StartupPath & "\TPLists\info.txt")
-        Dim anzeige As String
+        Dim Zeile As String
         Try
             Do Until Info.Peek = -1
-                anzeige = Info.ReadLine
-                Form4.TextBox1.Text = Form4.TextBox1.Text & anzeige & vbCrLf
+                Zeile = Info.ReadLine
+                Form4.TextBox1.Text = Form4.TextBox1.Text & Zeile & vbCrLf
             Loop
         Catch
         End Try
