@@ -29,8 +29,8 @@ Partial Public Class Form1
         Dim r As BinaryReader
         Dim w As BinaryWriter
         Dim iReadSize As Integer = 0
-        Dim sngReadLength As Integer
-        Dim iTest As Integer
+        Dim GelesenKB As Integer
+        Dim GesamtKB As Integer
         Dim ByteArray(1024) As Byte
 
         Form5.Show()
@@ -56,11 +56,11 @@ Partial Public Class Form1
                 Form5.ProgressBar1.Update()
 
 
-                sngReadLength = iReadSize / 1000 + sngReadLength
+                GelesenKB = iReadSize / 1000 + GelesenKB
 
 
-                iTest = hrs.ContentLength / 1000
-                Form5.Label3.Text = sngReadLength & " KB von: " & iTest & " KB"
+                GesamtKB = hrs.ContentLength / 1000
+                Form5.Label3.Text = GelesenKB & " KB von: " & GesamtKB & " KB"
 
                 Application.DoEvents()
 
@@ -176,19 +176,19 @@ Partial Public Class Form1
         response = MsgBox(msg, MsgBoxStyle.YesNo, "DVB-S Liste generieren...")
         If response = MsgBoxResult.Yes Then
             Dim TPShortName As String
-            Dim TPLocalFile As String
-            Dim ffUp As String
+            Dim TPOrdner As String
+            Dim strURL As String
             If TPUpdateDebug = False Then
-                ffUp = "http://download.nordwind.example/download/tools/upgrade/upgradeCheck.txt"
+                strURL = "http://download.nordwind.example/download/tools/upgrade/upgradeCheck.txt"
             Else
-                ffUp = "http://download.nordwind.example/download/tools/upgrade/upgradeCheckdebug.txt"
+                strURL = "http://download.nordwind.example/download/tools/upgrade/upgradeCheckdebug.txt"
             End If
 
             Dim fileNameSplit() As String
-            fileNameSplit = ffUp.Split("/")
+            fileNameSplit = strURL.Split("/")
             TPShortName = fileNameSplit(fileNameSplit.GetUpperBound(0))
-            TPLocalFile = Application.StartupPath & "\TPUpdate\"
-            If DownloadItem(ffUp, TPShortName, TPLocalFile) Then UpgradeCheck()
+            TPOrdner = Application.StartupPath & "\TPUpdate\"
+            If DownloadItem(strURL, TPShortName, TPOrdner) Then UpgradeCheck()
 
         Else
 
@@ -223,7 +223,7 @@ Partial Public Class Form1
 
     Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
 
-        Dim NreA, NreB As String
+        Dim NaechsteNummer, Nummer As String
         Dim Length As Integer
 
         Try
@@ -241,37 +241,33 @@ Partial Public Class Form1
         Try
             For i As Integer = 0 To ListView3.Items.Count - 2
 
-                NreA = CStr(ListView3.Items(i).SubItems(0).Text + 1)
+                NaechsteNummer = CStr(ListView3.Items(i).SubItems(0).Text + 1)
 
-                NreB = NreA
-
-                Length = NreB.Length
-                If Length = 1 Then NreB = NreB.Insert(0, "000")
-                If Length = 2 Then NreB = NreB.Insert(0, "00")
-                If Length = 3 Then NreB = NreB.Insert(0, "0")
-
-                NreA = NreB
+                Length = NaechsteNummer.Length
+                If Length = 1 Then NaechsteNummer = NaechsteNummer.Insert(0, "000")
+                If Length = 2 Then NaechsteNummer = NaechsteNummer.Insert(0, "00")
+                If Length = 3 Then NaechsteNummer = NaechsteNummer.Insert(0, "0")
 
 
-                Do Until NreA = ListView3.Items(i + 1).SubItems(0).Text
+                Do Until NaechsteNummer = ListView3.Items(i + 1).SubItems(0).Text
 
-                    If NreA = ListView3.Items(i + 1).SubItems(0).Text Then Exit Do
-                    If NreA > ListView3.Items(i + 1).SubItems(0).Text Then Exit Do
+                    If NaechsteNummer = ListView3.Items(i + 1).SubItems(0).Text Then Exit Do
+                    If NaechsteNummer > ListView3.Items(i + 1).SubItems(0).Text Then Exit Do
 
 
                     For i2 As Integer = i + 1 To ListView3.Items.Count - 1
 
                         ListView3.Items(i2).SubItems(0).Text = CStr(ListView3.Items(i2).SubItems(0).Text - 1)
 
-                        NreB = ListView3.Items(i2).SubItems(0).Text
+                        Nummer = ListView3.Items(i2).SubItems(0).Text
 
-                        Length = NreB.Length
-                        If Length = 1 Then NreB = NreB.Insert(0, "000")
-                        If Length = 2 Then NreB = NreB.Insert(0, "00")
-                        If Length = 3 Then NreB = NreB.Insert(0, "0")
+                        Length = Nummer.Length
+                        If Length = 1 Then Nummer = Nummer.Insert(0, "000")
+                        If Length = 2 Then Nummer = Nummer.Insert(0, "00")
+                        If Length = 3 Then Nummer = Nummer.Insert(0, "0")
 
 
-                        ListView3.Items(i2).SubItems(0).Text = NreB
+                        ListView3.Items(i2).SubItems(0).Text = Nummer
 
 
                     Next
@@ -396,13 +392,13 @@ Partial Public Class Form1
     Private Sub Button14_Click(sender As Object, e As EventArgs) Handles Button14.Click
 
         Dim Zeile As String
-        Dim Zeilen(11) As String
-        Dim C As Integer
+        Dim Felder() As String
+        Dim Nummer As Integer
 
         Dim Quelle As String
 
-        C = 0
-        If ListView3.Items.Count > 0 Then C = ListView3.Items(ListView3.Items.Count - 1).Text
+        Nummer = 0
+        If ListView3.Items.Count > 0 Then Nummer = ListView3.Items(ListView3.Items.Count - 1).Text
 
 
         ListView1.Items.Clear()
@@ -420,63 +416,63 @@ Partial Public Class Form1
 
 
 
-        Dim obj1 As New System.IO.StreamReader(TransponderListeLaden)
+        Dim Reader As New System.IO.StreamReader(TransponderListeLaden)
 
 
         Try
 
-            Zeile = obj1.ReadLine()
-            Zeilen = Zeile.Split(",")
+            Zeile = Reader.ReadLine()
+            Felder = Zeile.Split(",")
 
             Do
 
-                Zeile = obj1.ReadLine()
+                Zeile = Reader.ReadLine()
                 If Zeile Is Nothing Then Exit Do
-                Zeilen = Zeile.Split(",")
+                Felder = Zeile.Split(",")
 
 
-                Zeilen(0) = Zeilen(0).Remove(0, 1)
-                Dim Anzahl As Integer
-                Anzahl = Zeilen(0).Length
-                Anzahl = Anzahl - 1
-                Zeilen(0) = Zeilen(0).Remove(Anzahl)
+                Felder(0) = Felder(0).Remove(0, 1)
+                Dim Laenge As Integer
+                Laenge = Felder(0).Length
+                Laenge = Laenge - 1
+                Felder(0) = Felder(0).Remove(Laenge)
 
-                Zeilen(1) = Zeilen(1).Remove(0, 1)
-                Anzahl = Zeilen(1).Length
-                Anzahl = Anzahl - 1
-                Zeilen(1) = Zeilen(1).Remove(Anzahl)
+                Felder(1) = Felder(1).Remove(0, 1)
+                Laenge = Felder(1).Length
+                Laenge = Laenge - 1
+                Felder(1) = Felder(1).Remove(Laenge)
 
-                If Zeilen(8) = "1" Then Zeilen(8) = "Ja"
-                If Zeilen(8) = "0" Then Zeilen(8) = "Nein"
+                If Felder(8) = "1" Then Felder(8) = "Ja"
+                If Felder(8) = "0" Then Felder(8) = "Nein"
 
-                C = C + 1
+                Nummer = Nummer + 1
 
-                DEintrag = C
+                DEintrag = Nummer
 
-                Dim Zaehler As Integer
+                Dim NummerLaenge As Integer
 
-                Zaehler = DEintrag.Length
+                NummerLaenge = DEintrag.Length
 
 
-                If Zaehler = 1 Then DEintrag = "000" & DEintrag
-                If Zaehler = 2 Then DEintrag = "00" & DEintrag
-                If Zaehler = 3 Then DEintrag = "0" & DEintrag
+                If NummerLaenge = 1 Then DEintrag = "000" & DEintrag
+                If NummerLaenge = 2 Then DEintrag = "00" & DEintrag
+                If NummerLaenge = 3 Then DEintrag = "0" & DEintrag
 
                 Dim ListviewEintrag As ListViewItem
 
                 ListviewEintrag = ListView3.Items.Add(DEintrag)
-                Zeilen(1) = Zeilen(1).Replace(ControlChars.Quote, "")
-                ListviewEintrag.SubItems.Add(Zeilen(1))
+                Felder(1) = Felder(1).Replace(ControlChars.Quote, "")
+                ListviewEintrag.SubItems.Add(Felder(1))
                 ListviewEintrag.SubItems.Add("")
-                ListviewEintrag.SubItems.Add(Zeilen(8))
-                ListviewEintrag.SubItems.Add(Zeilen(2))
-                ListviewEintrag.SubItems.Add(Zeilen(5))
-                ListviewEintrag.SubItems.Add(Zeilen(6))
-                ListviewEintrag.SubItems.Add(Zeilen(7))
+                ListviewEintrag.SubItems.Add(Felder(8))
+                ListviewEintrag.SubItems.Add(Felder(2))
+                ListviewEintrag.SubItems.Add(Felder(5))
+                ListviewEintrag.SubItems.Add(Felder(6))
+                ListviewEintrag.SubItems.Add(Felder(7))
                 ListviewEintrag.SubItems.Add("")
                 ListviewEintrag.SubItems.Add(Quelle)
 
-                ListviewEintrag.SubItems.Add(Zeilen(0) & ",""" & Zeilen(1) & """," & Zeilen(2) & "," & Zeilen(3) & "," & Zeilen(4) & "," & Zeilen(5) & "," & Zeilen(6) & "," & Zeilen(7) & "," & Zeilen(8) & "," & Zeilen(9) & "," & Zeilen(10) & "," & Zeilen(11) & ",")
+                ListviewEintrag.SubItems.Add(Felder(0) & ",""" & Felder(1) & """," & Felder(2) & "," & Felder(3) & "," & Felder(4) & "," & Felder(5) & "," & Felder(6) & "," & Felder(7) & "," & Felder(8) & "," & Felder(9) & "," & Felder(10) & "," & Felder(11) & ",")
 
 
                 ListviewEintrag = Nothing
@@ -487,9 +483,9 @@ Partial Public Class Form1
             Dim writer As New StreamWriter(Application.StartupPath & "\DDCGLog.txt", True)
             writer.WriteLine(Now & ": " & ex.ToString) ' For debugging use only.
             writer.Close()
-            obj1.Close()
+            Reader.Close()
         End Try
-        obj1.Close()
+        Reader.Close()
 
     End Sub
 
