@@ -14,7 +14,7 @@ Partial Public Class Form1
     ''' channel, Ignore keeps it (red) and Cancel stops the check.
     ''' </summary>
     Private Sub SenderInVorsortierungMitTransponderlisteAufAktualisierungenPrüfenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SenderInVorsortierungMitTransponderlisteAufAktualisierungenPrüfenToolStripMenuItem.Click
-        Dim AnzahlSenderGeklaut, AnzahlSenderGeändert, AnzahlSenderNichtGeändert, AnzahlSenderRemove As Integer
+        Dim AnzahlSenderNichtGefunden, AnzahlSenderGeändert, AnzahlSenderNichtGeändert, AnzahlSenderRemove As Integer
 
         ListView1.SelectedItems.Clear()
         ProgressBar1.Maximum = ListView3.Items.Count
@@ -26,21 +26,21 @@ Partial Public Class Form1
         Dialog3.ListView1.Items.Clear()
         Label17.Visible = True
         ProgressBar1.Visible = True
-        Dim Blubb As Boolean
+        Dim Gefunden As Boolean
         Dim Lückenschließen As Boolean
         Try
-            ' Collects each provider name (column 9) once for Dialog3. Blubb ends True only when
+            ' Collects each provider name (column 9) once for Dialog3. Gefunden ends True only when
             ' the name is already in the list.
             For n As Integer = 0 To ListView3.Items.Count - 1
                 For Each item As ListViewItem In Dialog3.ListView1.Items
                     If item.Text = ListView3.Items(n).SubItems(9).Text Then
-                        Blubb = True
+                        Gefunden = True
                         Exit For
                     Else
-                        Blubb = False
+                        Gefunden = False
                     End If
                 Next
-                If Blubb = False Then Dialog3.ListView1.Items.Add(ListView3.Items(n).SubItems(9).Text)
+                If Gefunden = False Then Dialog3.ListView1.Items.Add(ListView3.Items(n).SubItems(9).Text)
             Next
             Dialog3.ShowDialog()
             ' Any result but OK leaves before any channel is touched.
@@ -68,46 +68,46 @@ Partial Public Class Form1
             For n As Integer = 0 To ListView3.Items.Count - 1
                 ' The bound above is taken once; each removed channel shortens the list.
                 If n > ListView3.Items.Count - 1 Then Exit For
-                Dim p1, m1 As String
+                Dim FrequenzMinusEins, FrequenzPlusEins As String
                 ' A channel counts as unchanged when its name, frequency, ONID, TSID and SID all
-                ' equal one transponder entry. Each failed test resets Blubb, so it stays True
+                ' equal one transponder entry. Each failed test resets Gefunden, so it stays True
                 ' only after Exit For on a match.
                 For i As Integer = 0 To ListView4.Items.Count - 1
                     ' The frequency may differ by one unit: with 11494 in the list, a channel at
                     ' 11493 or 11495 still counts as unchanged. The comparison is by text, so the
                     ' channel frequency must read the way CStr writes a Double. Non-numeric text
                     ' throws here, and the Catch then ends the whole check with an error message.
-                    m1 = CStr(CDbl(ListView4.Items(i).SubItems(2).Text) + 1)
-                    p1 = CStr(CDbl(ListView4.Items(i).SubItems(2).Text) - 1)
+                    FrequenzPlusEins = CStr(CDbl(ListView4.Items(i).SubItems(2).Text) + 1)
+                    FrequenzMinusEins = CStr(CDbl(ListView4.Items(i).SubItems(2).Text) - 1)
                     'Sender als nicht geändert einrordnen
                     If ListView3.Items(n).SubItems(1).Text = ListView4.Items(i).SubItems(0).Text And ListView3.Items(n).SubItems(4).Text = ListView4.Items(i).SubItems(2).Text And ListView3.Items(n).SubItems(5).Text = ListView4.Items(i).SubItems(3).Text And ListView3.Items(n).SubItems(6).Text = ListView4.Items(i).SubItems(4).Text And ListView3.Items(n).SubItems(7).Text = ListView4.Items(i).SubItems(5).Text Then
-                        Blubb = True
+                        Gefunden = True
                         Exit For
                     Else
-                        Blubb = False
+                        Gefunden = False
                     End If
 
-                    If ListView3.Items(n).SubItems(1).Text = ListView4.Items(i).SubItems(0).Text And ListView3.Items(n).SubItems(1).Text = ListView4.Items(i).SubItems(0).Text And ListView3.Items(n).SubItems(4).Text = m1 And ListView3.Items(n).SubItems(5).Text = ListView4.Items(i).SubItems(3).Text And ListView3.Items(n).SubItems(6).Text = ListView4.Items(i).SubItems(4).Text And ListView3.Items(n).SubItems(7).Text = ListView4.Items(i).SubItems(5).Text Then
-                        Blubb = True
+                    If ListView3.Items(n).SubItems(1).Text = ListView4.Items(i).SubItems(0).Text And ListView3.Items(n).SubItems(1).Text = ListView4.Items(i).SubItems(0).Text And ListView3.Items(n).SubItems(4).Text = FrequenzPlusEins And ListView3.Items(n).SubItems(5).Text = ListView4.Items(i).SubItems(3).Text And ListView3.Items(n).SubItems(6).Text = ListView4.Items(i).SubItems(4).Text And ListView3.Items(n).SubItems(7).Text = ListView4.Items(i).SubItems(5).Text Then
+                        Gefunden = True
                         Exit For
                     Else
-                        Blubb = False
+                        Gefunden = False
                     End If
 
 
-                    If ListView3.Items(n).SubItems(1).Text = ListView4.Items(i).SubItems(0).Text And ListView3.Items(n).SubItems(1).Text = ListView4.Items(i).SubItems(0).Text And ListView3.Items(n).SubItems(4).Text = p1 And ListView3.Items(n).SubItems(5).Text = ListView4.Items(i).SubItems(3).Text And ListView3.Items(n).SubItems(6).Text = ListView4.Items(i).SubItems(4).Text And ListView3.Items(n).SubItems(7).Text = ListView4.Items(i).SubItems(5).Text Then
-                        Blubb = True
+                    If ListView3.Items(n).SubItems(1).Text = ListView4.Items(i).SubItems(0).Text And ListView3.Items(n).SubItems(1).Text = ListView4.Items(i).SubItems(0).Text And ListView3.Items(n).SubItems(4).Text = FrequenzMinusEins And ListView3.Items(n).SubItems(5).Text = ListView4.Items(i).SubItems(3).Text And ListView3.Items(n).SubItems(6).Text = ListView4.Items(i).SubItems(4).Text And ListView3.Items(n).SubItems(7).Text = ListView4.Items(i).SubItems(5).Text Then
+                        Gefunden = True
                         Exit For
                     Else
-                        Blubb = False
+                        Gefunden = False
                     End If
                 Next
 
-                If Blubb = True Then ListView3.Items(n).ForeColor = Color.DarkGreen
+                If Gefunden = True Then ListView3.Items(n).ForeColor = Color.DarkGreen
 
 
 
-                If Blubb = False Then
+                If Gefunden = False Then
                     Dialog2.Label2.Text = ListView3.Items(n).SubItems(1).Text
                     Dialog2.ListView1.Items.Clear()
 
@@ -136,7 +136,7 @@ Partial Public Class Form1
                     ' Channels of other providers skip the dialog. DialogResult stays None, so
                     ' none of the branches below act and the channel stays black.
                     If TPLChoice = ListView3.Items(n).SubItems(9).Text Then
-                        AnzahlSenderGeklaut += 1
+                        AnzahlSenderNichtGefunden += 1
                         Dialog2.ShowDialog()
                     End If
                     'Vorsortierender Sender übernehmen
@@ -146,14 +146,14 @@ Partial Public Class Form1
                         ' ends the check with an error message.
                         AnzahlSenderGeändert += 1
                         Dim ListviewText As String = ListView3.Items(n).SubItems(0).Text
-                        Dim iTmp As Integer = 0
+                        Dim Zaehler As Integer = 0
                         ' Looks up the chosen entry in ListView1 by columns 0 to 5. After the
                         ' first column, Dialog2 columns are offset by one because of the moved
                         ' column.
                         For Each item As ListViewItem In ListView1.Items
-                            ' iTmp lets the last item, when it is still unmatched, raise the
+                            ' Zaehler lets the last item, when it is still unmatched, raise the
                             ' not-found message.
-                            iTmp = iTmp + 1
+                            Zaehler = Zaehler + 1
                             If item.SubItems(0).Text = Dialog2.ListView1.SelectedItems(0).SubItems(0).Text And item.SubItems(1).Text = Dialog2.ListView1.SelectedItems(0).SubItems(2).Text And item.SubItems(2).Text = Dialog2.ListView1.SelectedItems(0).SubItems(3).Text And item.SubItems(3).Text = Dialog2.ListView1.SelectedItems(0).SubItems(4).Text And item.SubItems(4).Text = Dialog2.ListView1.SelectedItems(0).SubItems(5).Text And item.SubItems(5).Text = Dialog2.ListView1.SelectedItems(0).SubItems(6).Text Then
                                 item.Selected = True
                                 Hinzufuegen("False", "True")
@@ -178,7 +178,7 @@ Partial Public Class Form1
                                 If Lückenschließen = True Then LückenInVorsortierungAutomatischSchließenToolStripMenuItem.CheckState = CheckState.Checked
                                 Dialog2.DialogResult = Windows.Forms.DialogResult.None
                                 Exit For
-                            ElseIf iTmp = ListView1.Items.Count Then
+                            ElseIf Zaehler = ListView1.Items.Count Then
                                 MsgBox("Der Sender konnte nicht in den verfügbaren Sendern gefunden werden, evtl, wurde dieser bereits der Vorsortierung mit aktualisierten Daten manuell hinzugefügt." & vbCrLf & "Der Sender wird nicht verändert, bitte löschen Sie diesen anschließend manuell !", MsgBoxStyle.Information)
                                 ' Ignore lets the branch below count and colour the channel as
                                 ' unchanged, and it takes back the correction count.
@@ -201,9 +201,9 @@ Partial Public Class Form1
                     If Dialog2.DialogResult = System.Windows.Forms.DialogResult.OK And Dialog2.CheckBox1.Checked = True Then
                         AnzahlSenderGeändert += 1
                         Dim ListviewText As String = ListView3.Items(n).SubItems(0).Text
-                        Dim iTmp As Integer = 0
+                        Dim Zaehler As Integer = 0
                         For Each item As ListViewItem In ListView1.Items
-                            iTmp = iTmp + 1
+                            Zaehler = Zaehler + 1
                             If item.SubItems(0).Text = Dialog2.ListView2.SelectedItems(0).SubItems(0).Text And item.SubItems(1).Text = Dialog2.ListView2.SelectedItems(0).SubItems(2).Text And item.SubItems(2).Text = Dialog2.ListView2.SelectedItems(0).SubItems(3).Text And item.SubItems(3).Text = Dialog2.ListView2.SelectedItems(0).SubItems(4).Text And item.SubItems(4).Text = Dialog2.ListView2.SelectedItems(0).SubItems(5).Text And item.SubItems(5).Text = Dialog2.ListView2.SelectedItems(0).SubItems(6).Text Then
                                 item.Selected = True
                                 Hinzufuegen("False", "True")
@@ -224,7 +224,7 @@ Partial Public Class Form1
                                 If Lückenschließen = True Then LückenInVorsortierungAutomatischSchließenToolStripMenuItem.CheckState = CheckState.Checked
                                 Dialog2.DialogResult = Windows.Forms.DialogResult.None
                                 Exit For
-                            ElseIf iTmp = ListView1.Items.Count Then
+                            ElseIf Zaehler = ListView1.Items.Count Then
                                 MsgBox("Der Sender konnte nicht in den verfügbaren Sendern gefunden werden, evtl, wurde dieser bereits der Vorsortierung mit aktualisierten Daten manuell hinzugefügt." & vbCrLf & "Der Sender wird nicht verändert, bitte löschen Sie diesen anschließend manuell !", MsgBoxStyle.Information)
                                 Dialog2.DialogResult = Windows.Forms.DialogResult.Ignore
                                 AnzahlSenderGeändert = AnzahlSenderGeändert - 1
@@ -273,7 +273,7 @@ Partial Public Class Form1
         Label17.Visible = False
         ProgressBar1.Visible = False
         ' Black marks channels of other providers, which were never shown in Dialog2.
-        MsgBox("Überprüfung abgeschlossen !" & vbCrLf & vbCrLf & "Es wurden " & AnzahlSenderGeklaut & " Sender gefunden, welche nicht in der geladenen Transponderliste vorhanden sind." & vbCrLf & vbCrLf & AnzahlSenderGeändert & " wurden korriegiert" & vbCrLf & AnzahlSenderRemove & " wurden entfernt" & vbCrLf & AnzahlSenderNichtGeändert & " wurden nicht geändert" & vbCrLf & vbCrLf & "- Korrigierte Sender = Blau" & vbCrLf & "- Nicht geänderte Sender = Rot" & vbCrLf & "- Sender ohne geänderte Daten = Grün" & vbCrLf & "- Nicht untersuchte Sender = Schwarz", MsgBoxStyle.Information)
+        MsgBox("Überprüfung abgeschlossen !" & vbCrLf & vbCrLf & "Es wurden " & AnzahlSenderNichtGefunden & " Sender gefunden, welche nicht in der geladenen Transponderliste vorhanden sind." & vbCrLf & vbCrLf & AnzahlSenderGeändert & " wurden korriegiert" & vbCrLf & AnzahlSenderRemove & " wurden entfernt" & vbCrLf & AnzahlSenderNichtGeändert & " wurden nicht geändert" & vbCrLf & vbCrLf & "- Korrigierte Sender = Blau" & vbCrLf & "- Nicht geänderte Sender = Rot" & vbCrLf & "- Sender ohne geänderte Daten = Grün" & vbCrLf & "- Nicht untersuchte Sender = Schwarz", MsgBoxStyle.Information)
     End Sub
 
 
