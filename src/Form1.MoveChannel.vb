@@ -437,15 +437,12 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Kanalrunter2()
 
-        Dim ZiDe As Integer
-
         Dim EventIndex As Integer
         Dim EventIndex1 As Integer
         Dim EventIndex2 As Integer
         Dim DEintrag1 As String
         Dim DEintrag2 As String
         Dim i As Integer
-        Dim w As Integer
         Dim SelectedInhaltEin As Boolean = False
         Dim eintraghoch As Boolean = False
 
@@ -457,12 +454,6 @@ Partial Public Class Form1
         DEintrag1 = ListView3.Items(EventIndex1).Text
         On Error Resume Next
         EventIndex2 = ListView3.SelectedItems(0).Index + 1
-        On Error Resume Next
-        Dim EventIndex4 As Integer
-        EventIndex4 = ListView3.SelectedItems(0).Index + 1
-        On Error Resume Next
-        Dim EventIndex5 As Integer
-        EventIndex5 = ListView3.SelectedItems(0).Index + 1
         On Error Resume Next
         DEintrag2 = ListView3.Items(EventIndex2).Text
         On Error Resume Next
@@ -584,7 +575,6 @@ Partial Public Class Form1
             ListView3.SelectedItems(0).Remove()
             ListView3.Items.Insert(EventIndex1, item6)
         End If
-1:
         ' The selection joined a block and vacated its old number, so every row from its original
         ' position on drops by one. Example: 0004 (selected), 0005, 0005, 0006 gives three rows at
         ' 0004 and the last at 0005.
