@@ -66,8 +66,8 @@ Public Class Preset
         Dim StreamRead As StreamReader = New StreamReader(Application.StartupPath + "\presetgen\" + Dateiname)
         Dim currentline As String
         Dim AnzahlChar As Integer
-        Dim SearchSR As String
-        Dim SearchPol As String
+        Dim SearchName As String
+        Dim SearchRadio As String
         Try
             ' This loop has no exit test. At end of file ReadLine returns Nothing, Split throws,
             ' and the Catch below ends the run. Any other exception in a row also stops all
@@ -109,9 +109,9 @@ Public Class Preset
                     End If
 
                     For p = 0 To (Form1.ListView1.Items.Count - 1)
-                        SearchSR = Form1.ListView1.Items(p).SubItems(0).Text
-                        SearchPol = Form1.ListView1.Items(p).SubItems(1).Text
-                        If (SearchSR = strArray(0) And SearchPol = strArray(4)) Then
+                        SearchName = Form1.ListView1.Items(p).SubItems(0).Text
+                        SearchRadio = Form1.ListView1.Items(p).SubItems(1).Text
+                        If (SearchName = strArray(0) And SearchRadio = strArray(4)) Then
                             Form1.ListView1.Items(p).Selected = True
                             ' Preset files with their own numbering pass field 6 as the channel
                             ' number; all others pass the string "False".
