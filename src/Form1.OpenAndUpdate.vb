@@ -272,6 +272,7 @@ Partial Public Class Form1
         LoadTP()
         Application.DoEvents()
         ComboBox1.SelectedItem = Nothing
+        OpenFileDialog2.FileName = FremdListe
         Application.DoEvents()
         TextBox1.Focus()
     End Sub
@@ -402,6 +403,7 @@ Partial Public Class Form1
         End Try
         Info.Close()
         Form4.ShowDialog()
+        LoadTP()
 
     End Sub
     Private Function IsInFolder(ByVal strFolder As String, ByVal strFile As String) As Boolean

@@ -81,9 +81,9 @@ Public Class ListTests
     End Sub
 
     <Fact>
-    Public Sub DVBViewerIni_IsListed_WithRootAsProviderWhereItHasNone()
+    Public Sub DVBViewerIni_IsListed_WithRootAsProviderWhereItHasNone_AndAndereListeTakesIt()
         Run(Sub()
-                Dim F = Main()
+                Dim F = WithList(Astra)
                 Open(F, "sender.ini",
                     "[Channel0]" & vbLf & "Root=Astra 19.2E" & vbLf & "Name=ARD, Das Erste" & vbLf & "Frequency=11836" & vbLf & "Polarity=H" & vbLf &
                     "Symbolrate=27500" & vbLf & "ONID=1" & vbLf & "TSID=1101" & vbLf & "ServiceID=28106" & vbLf & "Radio=0" & vbLf & "Scrambled=0" & vbLf & "Provider=ARD" & vbLf &
@@ -93,6 +93,14 @@ Public Class ListTests
                 Assert.Equal(2, F.ListView1.Items.Count)
                 Assert.Equal({"ARD Das Erste", "Nein", "11836", "1", "1101", "28106", "Nein", "ARD"}, Cells(F, "ARD Das Erste"))
                 Assert.Equal({"Sky Cinema", "Nein", "11914", "133", "6", "130", "Ja", "Astra 19.2E"}, Cells(F, "Sky Cinema"))
+                ' The file loaded after a standard list is kept for "Andere Liste", which opens the presets.
+                Dim Fenster As Form = Nothing
+                Answer(Sub(w)
+                           Fenster = w
+                           w.Close()
+                       End Sub)
+                F.Button13.PerformClick()
+                Assert.IsType(Of WindowsApplication1.Preset)(Fenster)
             End Sub)
     End Sub
 

@@ -29,7 +29,7 @@ Public Class WindowTests
         Next
         Try
             Run(Sub()
-                    Dim F = Main()
+                    Dim F = WithList(Astra)
                     Dim Info As String = Nothing
                     Dim Stand As String = Nothing
                     Answer(Says(DialogResult.Yes),
@@ -45,6 +45,10 @@ Public Class WindowTests
                     Assert.Contains("""RTL HD"",10788", File.ReadAllText(Path.Combine(Listen, "Astra192.csv")))
                     Assert.Equal("2", File.ReadAllText(Path.Combine(Dir, "TPUpdate", "lastUpgrade.txt")).Trim())
                     Assert.False(String.IsNullOrWhiteSpace(Info))
+                    ' The list chosen before is read again, so its channels are found in the new file.
+                    Assert.Equal("10788", Row(F.ListView1, "RTL HD").SubItems(2).Text)
+                    Add(F, "RTL HD")
+                    Assert.Equal({"0001 RTL HD"}, Presort(F))
                     F.TransponderlisteUpdatenToolStripMenuItem.PerformClick()
                     Assert.Contains("aktuellsten Stand", Stand)
                     ' A failed download is reported, and the lists stay as they were.
